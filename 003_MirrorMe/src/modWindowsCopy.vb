@@ -1,0 +1,87 @@
+Module modWindowsCopy
+
+    ''' <summary>
+    ''' Field order follows the shell's SHFILEOPSTRUCT.
+    ''' </summary>
+    Public Structure SHFILEOPSTRUCT
+        Dim hWnd As Long
+        Dim wFunc As Long
+        Dim pFrom As String
+        Dim pTo As String
+        Dim fFlags As Integer
+        Dim fAborted As Boolean
+        Dim hNameMaps As Long
+        Dim sProgress As String
+    End Structure
+
+    ''' <summary>
+    ''' Values match the shell's FO_ operation codes 1 to 4.
+    ''' </summary>
+    Public Enum CopyOperation_Enum
+        MOVE_o = 1
+        COPY_o = 2
+        DELETE_o = 3
+        RENAME_o = 4
+    End Enum
+
+    ''' <summary>
+    ''' Bit values, combined with Or into fFlags.
+    ''' </summary>
+    Public Enum CopyFlags_enum
+        MultipleDestinationFiles_f = &H1
+        ConfirmMouse_f = &H2
+        Silent_f = &H4
+        RenameCollision_f = &H8
+        NoConfirmation_f = &H10
+        ShowMappingHandle_f = &H20
+        NoRecurseParse_f = &H8000
+    End Enum
+
+    Public Enum NameMappings_Enum
+        AllowUndo_nm = &H40
+        FilesOnly_nm = &H80
+        SimpleProgress_nm = &H100
+        NoConfirmMakeDir_nm = &H200
+        NoErrorUI_nm = &H400
+        NoRecursion_nm = &H1000
+        NoCopySecurityAttributes_nm = &H800
+        NoConnectedElements_nm = &H2000
+        ShowNukeWarking_nm = &H4000
+    End Enum
+
+    Public Declare Function SHFileOperation Lib "shell32.dll" Alias "SHFileOperationA" (ByRef lpFileOp As SHFILEOPSTRUCT) As Integer
+
+    Const MAX_PATH = 260&
+
+    Private msModuleName As String = "modWindowsCopy"
+
+    ''' <summary>
+    ''' Copies through the Windows shell. Exceptions are logged through WriteToLog2 and never reach
+    ''' the caller.
+    ''' </summary>
+    Public Function WindowsCopy(ByVal sSource As String, _
+                                ByVal sDestination As String) As Boolean
+
+        Dim bRetVal As Boolean = False
+
+        Try
+            Dim copyfile As SHFILEOPSTRUCT
+
+            ' Makes frmMain the owner of any shell progress or error dialogs.
+            copyfile.hWnd = frmMain.Handle.ToInt32
+            copyfile.wFunc = CopyOperation_Enum.COPY_o
+            copyfile.pFrom = sSource
+            ' fFlags stays 0, so the shell shows its usual progress and confirmation prompts.
+            copyfile.pTo = sDestination
+
+            SHFileOperation(copyfile)
+
+        Catch ex As Exception
+            Call WriteToLog2(msModuleName, "WindowsCopy", ex.Message, Erl)
+        End Try
+
+        Return bRetVal
+
+    End Function
+
+End Module

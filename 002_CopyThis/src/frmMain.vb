@@ -45,6 +45,7 @@ Public Class frmMain
         'NoRecurseParse
         NoRecurseParse_f = &H8000
     End Enum
+    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Sequential, CharSet:=Runtime.InteropServices.CharSet.Unicode)>
     Public Structure SHFILEOPSTRUCT
         Public hwnd As IntPtr
         Public wFunc As IntPtr ' /* Copy Mode */
@@ -55,7 +56,7 @@ Public Class frmMain
         Public hNameMappings As IntPtr
         Public lpszProgressTitle As String
     End Structure
-    Private Declare Function SHFileOperation Lib "shell32.dll" Alias "SHFileOperationA" (ByRef lpFileOp As SHFILEOPSTRUCT) As IntPtr
+    Private Declare Unicode Function SHFileOperation Lib "shell32.dll" Alias "SHFileOperationW" (ByRef lpFileOp As SHFILEOPSTRUCT) As IntPtr
 
 #End Region
 

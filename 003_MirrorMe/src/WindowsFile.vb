@@ -397,17 +397,18 @@ Module WindowsFile
 
 #Region "API Functions"
     ''' <summary>
-    ''' The ANSI entry point matches the default ANSI string marshaling of Declare.
+    ''' The Unicode entry point passes each path list whole, its inner nulls included.
     ''' </summary>
-    Declare Function SHFileOperation Lib "shell32.dll" _
-        Alias "SHFileOperationA" (ByRef lpFileOp As SHFILEOPSTRUCT) As Integer
+    Declare Unicode Function SHFileOperation Lib "shell32.dll" _
+        Alias "SHFileOperationW" (ByRef lpFileOp As SHFILEOPSTRUCT) As Integer
 
     ''' <summary>
     ''' The field order and types must match the native structure, because it is passed ByRef to
     ''' shell32.
     ''' </summary>
+    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Sequential, CharSet:=Runtime.InteropServices.CharSet.Unicode)>
     Public Structure SHFILEOPSTRUCT
-        Public hwnd As Integer
+        Public hwnd As IntPtr
         Public wFunc As Integer
         Public pFrom As String
         Public pTo As String

@@ -3,6 +3,7 @@ Module modWindowsCopy
     ''' <summary>
     ''' Field order follows the shell's SHFILEOPSTRUCT.
     ''' </summary>
+    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Sequential, CharSet:=Runtime.InteropServices.CharSet.Unicode)>
     Public Structure SHFILEOPSTRUCT
         Dim hWnd As Long
         Dim wFunc As Long
@@ -49,7 +50,7 @@ Module modWindowsCopy
         ShowNukeWarking_nm = &H4000
     End Enum
 
-    Public Declare Function SHFileOperation Lib "shell32.dll" Alias "SHFileOperationA" (ByRef lpFileOp As SHFILEOPSTRUCT) As Integer
+    Public Declare Unicode Function SHFileOperation Lib "shell32.dll" Alias "SHFileOperationW" (ByRef lpFileOp As SHFILEOPSTRUCT) As Integer
 
     Const MAX_PATH = 260&
 

@@ -270,7 +270,9 @@ Module WindowsFile
         End Try
     End Function
     Function RunMyProcess(ByVal sProgram As String, ByVal sParameters As String, _
-                               ByVal bWait As Boolean, ByVal AsBatchFile As Boolean) As Object
+                               ByVal bWait As Boolean, ByVal AsBatchFile As Boolean, _
+                               Optional ByVal sWorkingFolder As String = "", _
+                               Optional ByVal iTimeOut As Integer = 0) As Object
         Dim oResult As Object = Nothing
         Dim sBatchFile As String
         Dim sThisText As String
@@ -280,12 +282,12 @@ Module WindowsFile
 
         Try
             If AsBatchFile Then
-                ' The file name is fixed, so each call overwrites the previous batch file. The -1
-                ' below waits without a time limit.
+                ' The file name is fixed, so each call overwrites the previous batch file. Without
+                ' a timeout (0) the wait has no time limit (-1).
                 sBatchFile = System.IO.Path.GetTempPath & "\SnapshotMirror.bat"
                 sThisText = sProgram.Trim & " " & sParameters.Trim
                 If WriteTextToFile(sThisText, sBatchFile) Then
-                    oResult = Shell(sBatchFile, AppWinStyle.NormalFocus, True, -1)
+                    oResult = Shell(sBatchFile, AppWinStyle.NormalFocus, True, If(iTimeOut > 0, iTimeOut, -1))
                 End If
             Else
                 oStartInfo = New ProcessStartInfo
@@ -293,8 +295,11 @@ Module WindowsFile
                 oStartInfo.FileName = sProgram
                 oStartInfo.Arguments = sParameters
                 oStartInfo.WindowStyle = ProcessWindowStyle.Normal
+                If sWorkingFolder <> "" Then oStartInfo.WorkingDirectory = sWorkingFolder
                 oProcess = Process.Start(oStartInfo)
                 If bWait Then
+                    ' A timeout (in ms) ends a process still running when it runs out.
+                    If iTimeOut > 0 AndAlso Not oProcess.WaitForExit(iTimeOut) Then oProcess.Kill()
                     oProcess.WaitForExit()
                 End If
                 ' Without bWait, ExitCode throws while the process is still running, and the

@@ -47,12 +47,13 @@ Module modNetworking
     ''' <summary>
     ''' Returns "True" on success and readable text on a known error. An unlisted error comes back
     ''' as its number in text, and an exception gives "". Callers must compare against the string
-    ''' "True".
+    ''' "True". sStatus receives the same text.
     ''' </summary>
     Public Function MapDrive(ByVal DriveLetter As String, _
                                 ByVal UNCPath As String, _
                                 Optional ByVal strUsername As String = Nothing, _
-                                Optional ByVal strPassword As String = Nothing) As String
+                                Optional ByVal strPassword As String = Nothing, _
+                                Optional ByRef sStatus As String = "") As String
 
         Dim sRetVal As String = ""
         Dim lMapResult As Integer
@@ -115,6 +116,7 @@ Module modNetworking
 
         End Try
 
+        sStatus = sRetVal
         Return sRetVal
 
     End Function

@@ -123,6 +123,14 @@ Module modProgram
         Return bRetVal
     End Function
 
+    ''' <summary>
+    ''' The error log under the name SnapshotLoader calls it by; hands on to WriteToLog2. The module
+    ''' may come as a name or as the calling form.
+    ''' </summary>
+    Public Function WriteToErrorLog(ByVal oModuleName As Object, ByVal sRoutine As String, ByVal sText As String, Optional ByVal ERL As Long = 0) As Boolean
+        Return WriteToLog2(oModuleName.ToString, sRoutine, sText, ERL)
+    End Function
+
     Public Sub WriteToLog(ByVal sTextMessage As String)
 
         Try

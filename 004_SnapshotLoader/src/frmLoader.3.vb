@@ -15,12 +15,12 @@ Partial Public Class frmLoader
         ' step stops the mirror.
         WriteIni(gsAppPath & "\MirrorMe_Settings.ini", "Settings", "txtSource", sMirrorSource2)
         WriteIni(gsAppPath & "\MirrorMe_Settings.ini", "Settings", "txtSource_UserName", txtShareUserName.Text)
-        ' Both passwords pass through EncryptString before they reach the settings file.
-        WriteIni(gsAppPath & "\MirrorMe_Settings.ini", "Settings", "txtSource_Password", EncryptString(txtSharePassword.Text))
+        ' Both passwords pass through EncryptMyPassword before they reach the settings file.
+        WriteIni(gsAppPath & "\MirrorMe_Settings.ini", "Settings", "txtSource_Password", EncryptMyPassword(txtSharePassword.Text))
 
         WriteIni(gsAppPath & "\MirrorMe_Settings.ini", "Settings", "txtTarget", sMirrorTarget2)
         WriteIni(gsAppPath & "\MirrorMe_Settings.ini", "Settings", "txtTarget_UserName", txtMirrorUserName.Text)
-        WriteIni(gsAppPath & "\MirrorMe_Settings.ini", "Settings", "txtTarget_Password", EncryptString(txtMirrorPassword.Text))
+        WriteIni(gsAppPath & "\MirrorMe_Settings.ini", "Settings", "txtTarget_Password", EncryptMyPassword(txtMirrorPassword.Text))
 
         WriteIni(gsAppPath & "\MirrorMe_Settings.ini", "Settings", "RadioUseWindowsCopy", CStr(True))
 
@@ -189,8 +189,8 @@ Partial Public Class frmLoader
                         ' The null-separated lists become one path per line. Line N of the source
                         ' file pairs with line N of the target file, so both lists must keep the
                         ' same order.
-                        If WriteTextToFile2(sFilesToCopySource.Replace(vbNullChar, vbCrLf), sCopySourceFile) Then
-                            If WriteTextToFile2(sFilesToCopyTarget.Replace(vbNullChar, vbCrLf), sCopyTargetFile) Then
+                        If WriteTextToFile(sFilesToCopySource.Replace(vbNullChar, vbCrLf), sCopySourceFile) Then
+                            If WriteTextToFile(sFilesToCopyTarget.Replace(vbNullChar, vbCrLf), sCopyTargetFile) Then
                             End If
                         End If
 
@@ -363,7 +363,7 @@ Partial Public Class frmLoader
             If WorkingWithSnapshotLog Then
                 sFileName = lblLogFile.Text
             Else
-                sFileName = sProgramLogFile
+                sFileName = sLogFile
             End If
 
             Dim oFile As New System.IO.FileInfo(sFileName)

@@ -92,7 +92,7 @@ Partial Public Class frmLoader
 100:
                 ' The result is ignored here; existence is checked again through DirectoryInfo
                 ' below.
-                If MakeSureFolderExists(txtMirror.Text) Then
+                If CreateMyFolder(txtMirror.Text) Then
                 End If
 110:
                 Dim diMirror As New DirectoryInfo(txtMirror.Text)
@@ -210,7 +210,7 @@ Partial Public Class frmLoader
         Try
             ' If the target folder cannot be ensured, the method returns before the lists are
             ' cleared.
-            If MakeSureFolderExists(sTarget) Then
+            If CreateMyFolder(sTarget) Then
             Else
                 ReturnValue = False
                 Return ReturnValue
@@ -333,10 +333,10 @@ Partial Public Class frmLoader
     End Function
 
 
-    Private Sub chkMirrorClear_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkMirrorClear_CheckedChanged(sender As Object, e As EventArgs) Handles chkMirrorClear.CheckedChanged
     End Sub
 
-    Private Sub chkMirrorOnlyClearOnFull_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkMirrorOnlyClearOnFull_CheckedChanged(sender As Object, e As EventArgs) Handles chkMirrorOnlyClearOnFull.CheckedChanged
         ' The exclusion runs one way only: ticking this clears chkMirrorClear, but not the
         ' reverse.
         If chkMirrorOnlyClearOnFull.Checked Then
@@ -344,7 +344,7 @@ Partial Public Class frmLoader
         End If
     End Sub
 
-    Private Sub cmdLoadPreviousLog_Click(sender As Object, e As EventArgs)
+    Private Sub cmdLoadPreviousLog_Click(sender As Object, e As EventArgs) Handles cmdLoadPreviousLog.Click
         Dim sFileName As String = ""
         Dim sCurrentDirectory As String = My.Application.Info.DirectoryPath & "\" & "Logs"
         ' The dialog opens on the log being viewed if it exists. Otherwise it opens on the Logs
@@ -365,7 +365,7 @@ Partial Public Class frmLoader
 
     End Sub
 
-    Private Sub cmdSendToSQL_Click(sender As Object, e As EventArgs)
+    Private Sub cmdSendToSQL_Click(sender As Object, e As EventArgs) Handles cmdSendToSQL.Click
         SetStatus("Checking Server...", Color.LightYellow)
         ' An empty last ID means the log is sent as a new record.
         Dim bIsNew As Boolean = (txtLastID.Text.Trim = "")
@@ -373,18 +373,18 @@ Partial Public Class frmLoader
         SetStatus("", Nothing)
     End Sub
 
-    Private Sub cmdCancel_Click(sender As Object, e As EventArgs)
+    Private Sub cmdCancel_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click
         ' This only sets the shared flag; nothing here stops the backup directly.
         gbCancelCurrentBackup = True
     End Sub
 
 #Region "Service Scripts"
 
-    Private Sub cmdServiceStart_Click(sender As Object, e As EventArgs)
+    Private Sub cmdServiceStart_Click(sender As Object, e As EventArgs) Handles cmdServiceStart.Click
         Call ServiceControl("SnapshotLoaderService", ServiceFunction_enum.Start_e, Me, "", "", "")
     End Sub
 
-    Private Sub cmdServiceStop_Click(sender As Object, e As EventArgs)
+    Private Sub cmdServiceStop_Click(sender As Object, e As EventArgs) Handles cmdServiceStop.Click
 
         Dim ReturnValue As Boolean = True
         If ProgramIsBusy() Then
@@ -397,7 +397,7 @@ Partial Public Class frmLoader
         End If
     End Sub
 
-    Private Sub cmdServiceInstall_Click(sender As Object, e As EventArgs)
+    Private Sub cmdServiceInstall_Click(sender As Object, e As EventArgs) Handles cmdServiceInstall.Click
         Try
             Dim Username As String = ""
             Dim Password As String = ""
@@ -414,7 +414,7 @@ Partial Public Class frmLoader
         End Try
     End Sub
 
-    Private Sub cmdServiceRemove_Click(sender As Object, e As EventArgs)
+    Private Sub cmdServiceRemove_Click(sender As Object, e As EventArgs) Handles cmdServiceRemove.Click
         Dim ReturnValue As Boolean = True
         If ProgramIsBusy() Then
             If MsgBox("The program is busy, do you still want to uninstall the service?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
@@ -426,7 +426,7 @@ Partial Public Class frmLoader
         End If
     End Sub
 
-    Private Sub cmdRestartService_Click(sender As Object, e As EventArgs)
+    Private Sub cmdRestartService_Click(sender As Object, e As EventArgs) Handles cmdRestartService.Click
         Dim ReturnValue As Boolean = True
         If ProgramIsBusy() Then
             If MsgBox("The program is busy, do you still want to restart the service?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
@@ -441,7 +441,7 @@ Partial Public Class frmLoader
         End If
     End Sub
 
-    Private Sub lblService_Click(sender As Object, e As EventArgs)
+    Private Sub lblService_Click(sender As Object, e As EventArgs) Handles lblService.Click
         Try
             If lblService.Text = "Running" Then
                 ServiceControl("SnapshotLoaderService", ServiceFunction_enum.Stop_e, Me, "", "", "")
@@ -453,7 +453,7 @@ Partial Public Class frmLoader
         End Try
     End Sub
 
-    Private Sub lblService_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub lblService_DoubleClick(sender As Object, e As EventArgs) Handles lblService.DoubleClick
         Try
             If lblService.Text = "Running" Then
                 ServiceControl("SnapshotLoaderService", ServiceFunction_enum.Stop_e, Me, "", "", "")
@@ -467,7 +467,7 @@ Partial Public Class frmLoader
 #End Region
 
 
-    Private Sub lblService_TextChanged(sender As Object, e As EventArgs)
+    Private Sub lblService_TextChanged(sender As Object, e As EventArgs) Handles lblService.TextChanged
         Try
 
 
@@ -486,7 +486,7 @@ Partial Public Class frmLoader
     ''' Schedule columns: Text enabled ("True"), 2 set, 3 type, 4-7 recurrence inputs, 8 next run
     ''' "yyyy-MM-dd HH:mm", 9 last start, 10 state, 11 process ID, 12 log file, 13 target.
     ''' </summary>
-    Private Sub TimerSchedule_Tick(sender As Object, e As EventArgs)
+    Private Sub TimerSchedule_Tick(sender As Object, e As EventArgs) Handles TimerSchedule.Tick
         Dim bWasChanged As Boolean
         Dim sTestDate As String
         Dim iFifteenSeconds As Integer
@@ -676,7 +676,7 @@ Partial Public Class frmLoader
         Return ReturnValue
     End Function
 
-    Private Sub ResetToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ResetToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ResetToolStripMenuItem.Click
         Try
             If lstSchedules.SelectedItems.Count > 0 Then
                 Dim SelectedScheduleItem As ListViewItem = lstSchedules.SelectedItems(0)

@@ -7,7 +7,7 @@ Partial Public Class frmLoader
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub cmdVmWareConnect_Click(sender As Object, e As EventArgs)
+    Private Sub cmdVmWareConnect_Click(sender As Object, e As EventArgs) Handles cmdVmWareConnect.Click
         Const sSession As String = "cmdVmWareConnect_Click"
         Try
             Dim szScriptPath = My.Application.Info.DirectoryPath & "\WinSCP.exe"
@@ -46,7 +46,7 @@ Partial Public Class frmLoader
         End Try
     End Sub
 
-    Private Sub cmdWinSCPDownloadFilesNow_Click(sender As Object, e As EventArgs)
+    Private Sub cmdWinSCPDownloadFilesNow_Click(sender As Object, e As EventArgs) Handles cmdWinSCPDownloadFilesNow.Click
         Const sSession As String = "cmdWinSCPDownloadFilesNow_Click"
         Try
             If moSession Is Nothing Then cmdVmWareConnect_Click(Nothing, Nothing)
@@ -66,7 +66,7 @@ Partial Public Class frmLoader
                 Exit Sub
             End If
             WriteToProgramLog("Making sure the target folder exists")
-            Call MakeTheTargetFolder(txtWinSCPTargetFolder.Text)
+            Call CreateMyFolder(txtWinSCPTargetFolder.Text)
             For Each oLI As ListViewItem In lstSourceFiles.Items
                 ' Clear background Colors
                 oLI.BackColor = SystemColors.Window
@@ -138,7 +138,7 @@ Partial Public Class frmLoader
         Return bReturn
     End Function
 
-    Private Sub cmdWinSCPSourceFilesImport_Click(sender As Object, e As EventArgs)
+    Private Sub cmdWinSCPSourceFilesImport_Click(sender As Object, e As EventArgs) Handles cmdWinSCPSourceFilesImport.Click
         Const sSession As String = "cmdWinSCPSourceFilesImport_Click"
         Try
             Dim sSource = My.Computer.Clipboard.GetText()
@@ -172,7 +172,7 @@ Partial Public Class frmLoader
 
     End Sub
 
-    Private Sub AddNewPathToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AddNewPathToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AddNewPathToolStripMenuItem.Click
         Const sSession As String = "AddNewPathToolStripMenuItem_Click"
         Try
             Dim sPath = InputBox("Enter Full Path", "Enter a New File with Full Path")
@@ -192,7 +192,7 @@ Partial Public Class frmLoader
 
     End Sub
 
-    Private Sub EditSelectedPathToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EditSelectedPathToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EditSelectedPathToolStripMenuItem.Click
         Const sSession As String = "EditSelectedPathToolStripMenuItem_Click"
         Try
             If lstSourceFiles.SelectedItems.Count > 0 Then
@@ -213,7 +213,7 @@ Partial Public Class frmLoader
 
     End Sub
 
-    Private Sub DeleteSelectedToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DeleteSelectedToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DeleteSelectedToolStripMenuItem.Click
         Const sSession As String = "DeleteSelectedToolStripMenuItem_Click"
         Try
             If lstSourceFiles.SelectedItems.Count > 0 Then
@@ -234,20 +234,20 @@ Partial Public Class frmLoader
     End Sub
 
 
-    Private Sub cmdWinSCP_Click(sender As Object, e As EventArgs)
+    Private Sub cmdWinSCP_Click(sender As Object, e As EventArgs) Handles cmdWinSCP.Click
         Process.Start("https://winscp.net/eng/download.php")
     End Sub
 
-    Private Sub chkWinSCP_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkWinSCP_CheckedChanged(sender As Object, e As EventArgs) Handles chkWinSCP.CheckedChanged
         GroupBoxVmWareCredentials.Enabled = chkWinSCP.Checked
         GroupBoxVmWareFiles.Enabled = chkWinSCP.Checked
     End Sub
 
-    Private Sub cmdVmWareClearList_Click(sender As Object, e As EventArgs)
+    Private Sub cmdVmWareClearList_Click(sender As Object, e As EventArgs) Handles cmdVmWareClearList.Click
         lstSourceFiles.Items.Clear()
     End Sub
 
-    Private Sub cmdOpenWinSCP_Click(sender As Object, e As EventArgs)
+    Private Sub cmdOpenWinSCP_Click(sender As Object, e As EventArgs) Handles cmdOpenWinSCP.Click
         Const sSession As String = "cmdopenWinSCP_Click"
         Try
             Dim bFound As Boolean = False
@@ -277,7 +277,7 @@ Partial Public Class frmLoader
         End Try
     End Sub
 
-    Private Sub cmdOpenVmWareTargetFolder_Click(sender As Object, e As EventArgs)
+    Private Sub cmdOpenVmWareTargetFolder_Click(sender As Object, e As EventArgs) Handles cmdOpenVmWareTargetFolder.Click
         Const sSession As String = "cmdOpenVmWareTargetFolder_Click"
         Try
             Process.Start(txtWinSCPTargetFolder.Text)
@@ -317,7 +317,7 @@ Partial Public Class frmLoader
 
     End Function
 
-    Private Sub cmdCheckSnapshotEXE_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub cmdCheckSnapshotEXE_MouseDown(sender As Object, e As MouseEventArgs) Handles cmdCheckSnapshotEXE.MouseDown
         Try
             If e.Button = MouseButtons.Right Then
                 Call UpdateEXEOnly()
@@ -327,10 +327,10 @@ Partial Public Class frmLoader
         End Try
     End Sub
 
-    Private Sub cmdCheckIn_Click(sender As Object, e As EventArgs)
+    Private Sub cmdCheckIn_Click(sender As Object, e As EventArgs) Handles cmdCheckIn.Click
         iCheckInSeconds = 0
     End Sub
-    Private Sub TimerProtocol_Tick(sender As Object, e As EventArgs)
+    Private Sub TimerProtocol_Tick(sender As Object, e As EventArgs) Handles TimerProtocol.Tick
         Try
             Dim sSecs = Format(Now, "ss")
             If sSecs = "00" Then
@@ -355,15 +355,15 @@ Partial Public Class frmLoader
         End Try
     End Sub
 
-    Private Sub cmdEstablishProtocol_Click(sender As Object, e As EventArgs)
+    Private Sub cmdEstablishProtocol_Click(sender As Object, e As EventArgs) Handles cmdEstablishProtocol.Click
         EstablishProperProtocol()
     End Sub
 
-    Private Sub chkForceProtocols_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkForceProtocols_CheckedChanged(sender As Object, e As EventArgs) Handles chkForceProtocols.CheckedChanged
         GroupBoxWebServOverWrite.Enabled = chkForceProtocols.Checked
     End Sub
 
-    Private Sub cmdTestConnection_Click(sender As Object, e As EventArgs)
+    Private Sub cmdTestConnection_Click(sender As Object, e As EventArgs) Handles cmdTestConnection.Click
 
         gbWebServiceOverWriteSecurity = chkForceProtocols.Checked
         gsWebService = txtWebService.Text
@@ -391,12 +391,12 @@ Partial Public Class frmLoader
 
     End Sub
 
-    Private Sub optUseDriveLetter_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub optUseDriveLetter_CheckedChanged(sender As Object, e As EventArgs) Handles optUseDriveLetter.CheckedChanged
         EnableDriveToMap(optUseDriveLetter.Checked)
         SetTargetLocation()
     End Sub
 
-    Private Sub optUseNetworkPath_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub optUseNetworkPath_CheckedChanged(sender As Object, e As EventArgs) Handles optUseNetworkPath.CheckedChanged
         EnableDriveToMap(optUseDriveLetter.Checked)
     End Sub
     Private Sub SetTargetLocation()
@@ -415,7 +415,7 @@ Partial Public Class frmLoader
         End Try
     End Sub
 
-    Private Sub cboDriveToMap_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboDriveToMap_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboDriveToMap.SelectedIndexChanged
         SetTargetLocation()
     End Sub
     Private Function DriveExists(sPath As String) As Boolean
@@ -431,7 +431,7 @@ Partial Public Class frmLoader
 
     End Function
 
-    Private Sub txtMirror_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtMirror_TextChanged(sender As Object, e As EventArgs) Handles txtMirror.TextChanged
         Try
             If txtMirror.Text.Length > 2 Then
                 Dim sSubstring = txtMirror.Text.Substring(0, 2)
@@ -451,7 +451,7 @@ Partial Public Class frmLoader
 
     End Sub
 
-    Private Sub cmdMapMirror_Click(sender As Object, e As EventArgs)
+    Private Sub cmdMapMirror_Click(sender As Object, e As EventArgs) Handles cmdMapMirror.Click
         Const sSession As String = "cmdMapMirror_Click"
         Try
             Dim bReturn As Boolean = False
@@ -471,12 +471,12 @@ Partial Public Class frmLoader
         End Try
     End Sub
 
-    Private Sub cmdUnMapMirror_Click(sender As Object, e As EventArgs)
+    Private Sub cmdUnMapMirror_Click(sender As Object, e As EventArgs) Handles cmdUnMapMirror.Click
         UnMapDriveUsingNet(txtMirror.Text)
         Dim d2 As New DirectoryInfo(txtMirror.Text)
     End Sub
 
-    Private Sub cmdFileLevel_AddFolder_Click(sender As Object, e As EventArgs)
+    Private Sub cmdFileLevel_AddFolder_Click(sender As Object, e As EventArgs) Handles cmdFileLevel_AddFolder.Click
         Const sSession As String = "cmdFileLevel_BrowseFolder_Click"
         Try
             Dim sPath As String = ""
@@ -494,7 +494,7 @@ Partial Public Class frmLoader
                 lstFileLevelSourceFolders.Items.Add(oLi)
             End If
         Catch ex As Exception
-            WriteToErrorLog(Me, "cmdAddExclusion_Click", Erl, ex.Message)
+            WriteToErrorLog(Me, "cmdAddExclusion_Click", ex.Message, Erl)
         Finally
 
         End Try
@@ -568,7 +568,7 @@ Partial Public Class frmLoader
         Return bReturn
 
     End Function
-    Private Sub chkFileLevel_UseBackupTarget_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkFileLevel_UseBackupTarget_CheckedChanged(sender As Object, e As EventArgs) Handles chkFileLevel_UseBackupTarget.CheckedChanged
         cmdFileLevel_BrowseFolder.Enabled = Not chkFileLevel_UseBackupTarget.Checked
         If chkFileLevel_UseBackupTarget.Checked Then
             txtFileLevelTargetFolder.Text = txtTargetLocation.Text & "\FileLevelBackup"
@@ -577,7 +577,7 @@ Partial Public Class frmLoader
         End If
     End Sub
 
-    Private Sub chkFileLevel_Enable_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkFileLevel_Enable_CheckedChanged(sender As Object, e As EventArgs) Handles chkFileLevel_Enable.CheckedChanged
         FileLevel_Panel.Enabled = chkFileLevel_Enable.Checked
         chkFileLevel_UseBackupTarget.Enabled = chkFileLevel_Enable.Checked
         txtFileLevelTargetFolder.Enabled = chkFileLevel_Enable.Checked

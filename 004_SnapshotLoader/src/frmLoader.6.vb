@@ -12,7 +12,7 @@ Partial Public Class frmLoader
 
 #Region "File Level"
 
-    Private Sub cmdFileLevel_BrowseFolder_Click(sender As Object, e As EventArgs)
+    Private Sub cmdFileLevel_BrowseFolder_Click(sender As Object, e As EventArgs) Handles cmdFileLevel_BrowseFolder.Click
         Const mcProcName As String = "cmdFileLevel_BrowseFolder_Click"
         Try
             Dim obj As New FolderBrowserDialog
@@ -25,7 +25,7 @@ Partial Public Class frmLoader
         End Try
     End Sub
 
-    Private Sub cmdFileLevel_RemoveFolder_Click(sender As Object, e As EventArgs)
+    Private Sub cmdFileLevel_RemoveFolder_Click(sender As Object, e As EventArgs) Handles cmdFileLevel_RemoveFolder.Click
         Const mcProcName As String = "cmdFileLevel_RemoveFolder_Click"
 
         Try
@@ -41,41 +41,41 @@ Partial Public Class frmLoader
         End Try
     End Sub
 
-    Private Sub CopySelectedOnlyToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub CopySelectedOnlyToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopySelectedOnlyToolStripMenuItem.Click
         ' Nothing runs when no row is selected.
         If lstFileLevelSourceFolders.SelectedItems.Count > 0 Then Call DoFileLevelCopyNow(True) 'Copy selected Task(s) Only - for testing purposes
     End Sub
 
-    Private Sub cmdFileLevelCopyNow_Click(sender As Object, e As EventArgs)
+    Private Sub cmdFileLevelCopyNow_Click(sender As Object, e As EventArgs) Handles cmdFileLevelCopyNow.Click
         Call DoFileLevelCopyNow(False) 'Copy ALL Tasks - Scheduled
     End Sub
 
-    Private Sub CancelToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub CancelToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles CancelToolStripMenuItem1.Click
         Call Wait(0)
     End Sub
 
-    Private Sub chkRescan_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkRescan_CheckedChanged(sender As Object, e As EventArgs) Handles chkRescan.CheckedChanged
     End Sub
 
 #End Region
 
-    Private Sub Label10_Click(sender As Object, e As EventArgs)
+    Private Sub Label10_Click(sender As Object, e As EventArgs) Handles Label10.Click
 
     End Sub
 
-    Private Sub Label10_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub Label10_DoubleClick(sender As Object, e As EventArgs) Handles Label10.DoubleClick
         Call ShowOrHidePassword(txtSmtpPassword)
     End Sub
 
-    Private Sub txtSmtpServer_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtSmtpServer_TextChanged(sender As Object, e As EventArgs) Handles txtSmtpServer.TextChanged
 
     End Sub
 
-    Private Sub cmdSendEmail_Click(sender As Object, e As EventArgs)
+    Private Sub cmdSendEmail_Click(sender As Object, e As EventArgs) Handles cmdSendEmail.Click
         Call SendEmailNowUsingNewFunction()
     End Sub
 
-    Private Sub cmdWindowsScheduler_Refresh_Click(sender As Object, e As EventArgs)
+    Private Sub cmdWindowsScheduler_Refresh_Click(sender As Object, e As EventArgs) Handles cmdWindowsScheduler_Refresh.Click
 
     End Sub
 

@@ -3514,7 +3514,6 @@ Partial Class frmLoader
         '
         'ServiceController1
         '
-        Me.ServiceController1.ServiceName = "SnapshotLoaderService"
         '
         'TimerResetRunning
         '

@@ -618,7 +618,7 @@ Module modREST
         For Each sJSONObject In JSONStringArray
             Dim vals() As String = sJSONObject.Replace("{", "").Replace("}", "").Split(New Char() {Chr(44)}, StringSplitOptions.RemoveEmptyEntries)
             Dim dr As DataRow = dt.NewRow()
-            For Each val In vals
+            For Each val As String In vals
                 Try
                     Dim sPosition As Integer = val.IndexOf(":")
                     Dim ColumnName As String = val.Substring(0, sPosition - 1).Replace("\" & Chr(34), Chr(34)).Replace(Chr(34), "")

@@ -139,6 +139,22 @@ Module modUpdate
 
     End Function
 
+    ''' <summary>
+    ''' Fetches the newer program that CheckNewVersion finds, without running it.
+    ''' </summary>
+    Public Function UpdateEXEOnly() As Boolean
+        UpdateEXEOnly = False
+        Dim LatestVersion As New Version_Struc
+        Try
+            If CheckNewVersion(LatestVersion) Then
+                DeleteUpdateFile()
+                UpdateEXEOnly = DownloadMyFile(LatestVersion.LatestExeLocation, msTargetForDownloadUpdateFile)
+            End If
+        Catch ex As Exception
+            modProgram.WriteToErrorLog(msModuleName, "UpdateEXEOnly", ex.Message, Erl)
+        End Try
+    End Function
+
     Public Function RunWinSCP() As Boolean
         RunWinSCP = False
 

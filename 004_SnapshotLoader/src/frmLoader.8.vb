@@ -1,0 +1,275 @@
+Imports System.IO
+
+Partial Public Class frmLoader
+    Inherits System.Windows.Forms.Form
+
+#Region "Backup Run"
+
+    ''' <summary>
+    ''' Appends an entry to the run's log file (lblLogFile), to its copy in gsAppPath\Logs and to
+    ''' the report text. iEntry is passed by every caller; nothing here reads it.
+    ''' </summary>
+    Private Sub AddEntryToSnapShotLog(ByVal sText As String, ByVal iEntry As Integer)
+        Try
+            txtSendLog.AppendText(sText)
+            If lblLogFile.Text.Trim <> "" Then
+                File.AppendAllText(lblLogFile.Text, sText)
+                CreateMyFolder(gsAppPath & "\Logs")
+                File.AppendAllText(gsAppPath & "\Logs\" & Path.GetFileName(lblLogFile.Text.Replace("\", "/")), sText)
+            End If
+        Catch ex As Exception
+            WriteToErrorLog(msModuleName, "AddEntryToSnapShotLog", ex.Message, Erl)
+        End Try
+    End Sub
+
+    Private Sub LogNow(ByVal sText As String)
+        AddEntryToSnapShotLog(Format(Now, "yyyy-MM-dd HH:mm:ss") & " " & sText & vbCrLf, 0)
+    End Sub
+
+    ''' <summary>
+    ''' One backup run on the current settings: map the target, run the command before, fetch the
+    ''' VMware files, run Drive Snapshot, run the command after, the file-level copy, the mirror,
+    ''' the reports, then unmap. li is the schedule row, Nothing for Run Now.
+    ''' </summary>
+    Private Sub StartBackupProcedure(ByVal li As ListViewItem)
+        Dim bMapped As Boolean = False
+        Try
+            gbCancelCurrentBackup = False
+            lblLogFile.Text = ""
+            txtSendLog.Text = ""
+            txtLastID.Text = ""
+            WriteToProgramLog("Starting the backup of SET" & cboBackupSet.Text & " " & cboBackupType.Text)
+
+            If chkDriveMapping.Checked Then bMapped = MapMyDriveNow(txtNetworkShare.Text, txtShareUserName.Text, txtSharePassword.Text)
+
+            Dim sSetFolder As String = BackSlashMyPath(txtTargetLocation.Text) & "SET" & cboBackupSet.Text
+            Dim sTypeFolder As String = sSetFolder & "\" & cboBackupType.Text
+            CreateMyFolder(sTypeFolder & "\Logs")
+            lblLogFile.Text = sTypeFolder & "\Logs\" & Format(Now, "yyyy-MM-dd_HH-mm-ss") & "_SET" & cboBackupSet.Text & "_" & cboBackupType.Text & ".txt"
+            LogNow("Starting the Backup of SET" & cboBackupSet.Text & " " & cboBackupType.Text & " to " & sTypeFolder)
+            If chkDriveMapping.Checked Then LogNow("Mapping " & txtNetworkShare.Text & ": " & lblStatus.Text)
+
+            If chkPreCommand.Checked And txtPreCommand.Text.Trim <> "" Then
+                LogNow("Run Before: " & txtPreCommand.Text)
+                LogNow("Run Before finished: " & CStr(RunMyProcess(txtPreCommand.Text, "", True, True, "", iTimeOut)))
+            End If
+
+            If chkWinSCP.Checked Then cmdWinSCPDownloadFilesNow_Click(Nothing, Nothing)
+
+            msBackupResult = If(RunDriveSnapshot(li, sSetFolder, sTypeFolder), "Successful", "Failed")
+            LogNow("Backup " & msBackupResult)
+            cboSendResult.Text = msBackupResult
+            cboSendSet.Text = cboBackupSet.Text
+            cboSendType.Text = cboBackupType.Text
+
+            If chkPreCommand.Checked And txtPostCommand.Text.Trim <> "" Then
+                LogNow("Run After: " & txtPostCommand.Text)
+                LogNow("Run After finished: " & CStr(RunMyProcess(txtPostCommand.Text, "", True, True, "", iTimeOut)))
+            End If
+
+            If chkFileLevel_Enable.Checked Then
+                Dim iGood As Integer = 0
+                Dim iBad As Integer = 0
+                DoFileLevelCopyNow(False)
+                LogNow("File Level Copy Worked: " & CStr(FileLevelCopyWorked(iGood, iBad)) & ", " & iGood & " copied, " & iBad & " failed")
+            End If
+
+            If chkMirror.Checked Then
+                cboSendMirror.Text = If(InternalMirror(True), "Successful", "Failed")
+            ElseIf chkMirrorNotNeeded.Checked Then
+                cboSendMirror.Text = "Not Needed"
+            ElseIf chkMirrorNotSet.Checked Then
+                cboSendMirror.Text = "Not Set"
+            End If
+
+            If chkSendToSQL.Checked Then SendLogViaREST(txtLastID.Text.Trim = "")
+            If chkSendLogsViaEmail.Checked Then SendEmailNowUsingNewFunction()
+        Catch ex As Exception
+            WriteToErrorLog(msModuleName, "StartBackupProcedure", ex.Message, Erl)
+        Finally
+            If bMapped Then UnmapDrive(If(optUseDriveLetter.Checked, cboDriveToMap.Text, txtNetworkShare.Text))
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Runs Drive Snapshot (txtExePath) on txtDrivesToBackup into the type folder, a DIFF against
+    ''' the FULL's hash file; its output goes into the log. Bounded by txtHoursForBackup and ended
+    ''' by Cancel. True when it exits 0.
+    ''' </summary>
+    Private Function RunDriveSnapshot(ByVal li As ListViewItem, ByVal sSetFolder As String, ByVal sTypeFolder As String) As Boolean
+        Dim bReturn As Boolean = False
+        Try
+            Dim sArguments As String = txtDrivesToBackup.Text.Trim & " " & DoubleQuoteMyPath(sTypeFolder & "\$disk.sna")
+            If cboBackupType.Text = "DIFF" Then sArguments &= " " & DoubleQuoteMyPath("-h" & sSetFolder & "\FULL\$disk.hsh")
+            sArguments &= If(rbUseVssNo.Checked, " --novss", " --UseVSS")
+            If lstExclusions.Items.Count > 0 Then
+                Dim lstFolders As New List(Of String)
+                For Each oItem As ListViewItem In lstExclusions.Items
+                    lstFolders.Add(oItem.Text)
+                Next
+                sArguments &= " " & DoubleQuoteMyPath("--exclude:" & String.Join(",", lstFolders))
+            End If
+            LogNow("Running " & txtExePath.Text & " " & sArguments)
+
+            Dim oStartInfo As New ProcessStartInfo(txtExePath.Text, sArguments)
+            oStartInfo.UseShellExecute = False
+            oStartInfo.CreateNoWindow = True
+            oStartInfo.RedirectStandardOutput = True
+            oStartInfo.RedirectStandardError = True
+            Dim oLines As New Collections.Concurrent.ConcurrentQueue(Of String)
+            moSnapshotProcess = New Process
+            moSnapshotProcess.StartInfo = oStartInfo
+            AddHandler moSnapshotProcess.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing Then oLines.Enqueue(e.Data)
+            AddHandler moSnapshotProcess.ErrorDataReceived, Sub(s, e) If e.Data IsNot Nothing Then oLines.Enqueue(e.Data)
+            moSnapshotProcess.Start()
+            moSnapshotProcess.BeginOutputReadLine()
+            moSnapshotProcess.BeginErrorReadLine()
+            miCurrentProcessID = moSnapshotProcess.Id
+            If li IsNot Nothing Then li.SubItems(ListCol_e.pID_e).Text = CStr(miCurrentProcessID)
+
+            Dim dEnd As Date = Now.AddHours(MakeZeroIfNull(txtHoursForBackup.Text, 23))
+            Dim sLine As String = ""
+            Do Until moSnapshotProcess.WaitForExit(100)
+                Do While oLines.TryDequeue(sLine)
+                    LogNow(sLine)
+                Loop
+                My.Application.DoEvents()
+                If gbCancelCurrentBackup Or Now > dEnd Then
+                    LogNow(If(gbCancelCurrentBackup, "Backup cancelled", "Backup took longer than " & txtHoursForBackup.Text & " hours") & ", ending Drive Snapshot")
+                    moSnapshotProcess.Kill()
+                End If
+            Loop
+            moSnapshotProcess.WaitForExit()
+            Do While oLines.TryDequeue(sLine)
+                LogNow(sLine)
+            Loop
+            LogNow("Drive Snapshot exit code: " & moSnapshotProcess.ExitCode)
+            bReturn = (moSnapshotProcess.ExitCode = 0)
+        Catch ex As Exception
+            LogNow("Drive Snapshot could not run: " & ex.Message)
+            WriteToErrorLog(msModuleName, "RunDriveSnapshot", ex.Message, Erl)
+        Finally
+            If li IsNot Nothing Then li.SubItems(ListCol_e.pID_e).Text = ""
+        End Try
+        Return bReturn
+    End Function
+
+    Private Sub cmdRunNow_Click(sender As Object, e As EventArgs) Handles cmdRunNow.Click
+        WriteBusyOrNotToIniFile(True)
+        StartBackupProcedure(Nothing)
+        WriteBusyOrNotToIniFile(False)
+    End Sub
+
+    Private Sub cmdCopyMirrorNow_Click(sender As Object, e As EventArgs) Handles cmdCopyMirrorNow.Click
+        SetStatus(If(InternalMirror(False), "Mirror Successful", "Mirror Failed"))
+    End Sub
+
+    Private Sub AddEntryToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AddEntryToolStripMenuItem.Click
+        Dim li As ListViewItem = Nothing
+        If MakeNewSchedItem(li) Then
+            lstSchedules.Items.Add(li)
+            SaveSchedules(lstSchedules)
+        End If
+    End Sub
+
+#End Region
+
+#Region "Reports"
+
+    ''' <summary>
+    ''' Sends the Send Logs tab as one report: a new row (its ID into txtLastID) or an update of row
+    ''' txtLastID. When the service does not answer, frmRetryInTen asks again, up to
+    ''' txtRetrySQLCount times.
+    ''' </summary>
+    Private Function SendLogViaREST(ByVal bIsNew As Boolean) As Boolean
+        Dim bReturn As Boolean = False
+        Try
+            Dim oValues As New Specialized.NameValueCollection
+            oValues.Add("SiteName", txtSiteName.Text)
+            oValues.Add("BackupSet", cboSendSet.Text)
+            oValues.Add("BackupType", cboSendType.Text)
+            oValues.Add("BackupResult", cboSendResult.Text)
+            oValues.Add("MirrorResult", cboSendMirror.Text)
+            oValues.Add("BackupLog", txtSendLog.Text)
+            oValues.Add("ExpireDate", ExtractExpireDate().ToString)
+            Dim iRetry As Integer = 0
+            lblRetrySendToSQL.Text = "Retry: 0"
+            Do
+                Dim sAnswer As String = If(bIsNew, RESTInsert("tblBackupLogs", oValues), RESTUpdate("tblBackupLogs", CLng(MakeZeroIfNull(txtLastID.Text)), oValues))
+                If IsNumeric(sAnswer) Then
+                    If bIsNew Then txtLastID.Text = sAnswer
+                    bReturn = True
+                    Exit Do
+                End If
+                iRetry += 1
+                If iRetry > MakeZeroIfNull(txtRetrySQLCount.Text) Then Exit Do
+                lblRetrySendToSQL.Text = "Retry: " & iRetry
+                Dim oRetry As New frmRetryInTen
+                If Not oRetry.LoadTheForm("The web service did not answer. Retry " & iRetry & " of " & txtRetrySQLCount.Text, Me) Then Exit Do
+            Loop
+            WriteToProgramLog("Report sent to the web service: " & CStr(bReturn) & ", ID " & txtLastID.Text)
+        Catch ex As Exception
+            WriteToErrorLog(msModuleName, "SendLogViaREST", ex.Message, Erl)
+        End Try
+        Return bReturn
+    End Function
+
+    ''' <summary>
+    ''' Before the mirror copies: the report with the mirror In Progress, when reports go to SQL.
+    ''' A run with no report row yet gets a new one.
+    ''' </summary>
+    Private Sub SendLogToMySQL(ByVal bIsNew As Boolean, ByVal bMirrorInProgress As Boolean)
+        If chkSendToSQL.Checked Then
+            If bMirrorInProgress Then cboSendMirror.Text = "In Progress"
+            SendLogViaREST(bIsNew Or txtLastID.Text.Trim = "")
+        End If
+    End Sub
+
+    Private Sub LoadReportToSend(ByVal sFile As String)
+        Try
+            txtSendLog.Text = File.ReadAllText(sFile)
+            lblViewingLog.Text = sFile
+            Dim oExpiry As Object = ExtractExpireDate()
+            lblExpiry.Text = If(IsDBNull(oExpiry), "NULL", oExpiry.ToString)
+        Catch ex As Exception
+            WriteToErrorLog(msModuleName, "LoadReportToSend", ex.Message, Erl)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Mails the log to every address of txtToAddresses (separated by ";") through the SMTP server
+    ''' of the Send By Email group.
+    ''' </summary>
+    Private Function SendEmailNowUsingNewFunction() As Boolean
+        Dim bReturn As Boolean = False
+        Try
+            SetStatus("Sending the log by Email...", Color.LightYellow)
+            Using oMail As New Net.Mail.MailMessage
+                oMail.From = New Net.Mail.MailAddress(txtFromAddress.Text.Trim)
+                For Each sAddress As String In txtToAddresses.Text.Split(";"c)
+                    If sAddress.Trim <> "" Then oMail.To.Add(sAddress.Trim)
+                Next
+                oMail.Subject = txtSiteName.Text & ": Backup SET" & cboSendSet.Text & " " & cboSendType.Text & " " & cboSendResult.Text
+                oMail.Body = txtSendLog.Text
+                Using oSmtp As New Net.Mail.SmtpClient(txtSmtpServer.Text.Trim, CInt(MakeZeroIfNull(txtSmtpPort.Text, 25)))
+                    oSmtp.EnableSsl = chkSmtpUseSSL.Checked
+                    If txtSmtpUser.Text.Trim <> "" Then oSmtp.Credentials = New Net.NetworkCredential(txtSmtpUser.Text.Trim, txtSmtpPassword.Text)
+                    oSmtp.Send(oMail)
+                End Using
+            End Using
+            bReturn = True
+            SetStatus("Email sent to " & txtToAddresses.Text)
+        Catch ex As Exception
+            SetStatus("Failed to send the Email: " & ex.Message, Color.LightPink)
+            WriteToErrorLog(msModuleName, "SendEmailNowUsingNewFunction", ex.Message, Erl)
+        End Try
+        Return bReturn
+    End Function
+
+    Private Sub cmdUpdate_Click(sender As Object, e As EventArgs) Handles cmdUpdate.Click
+        DownloadAndRunUpdate(Me, LatestViersion, lblStatus)
+    End Sub
+
+#End Region
+
+End Class

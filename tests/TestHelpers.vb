@@ -17,4 +17,46 @@ Friend Module TestHelpers
         Return Process.Start(oInfo)
     End Function
 
+    ''' <summary>
+    ''' A new frmLoader as the program starts it, over an ini that points it at this machine's
+    ''' services, plus the given Settings lines; the settings, schedules and lists of earlier tests
+    ''' are removed first.
+    ''' </summary>
+    Friend Function NewLoader(ByVal ParamArray asIniLines() As String) As Snapshot_Loader.frmLoader
+        Dim sDir As String = AppDomain.CurrentDomain.BaseDirectory
+        For Each sFile As String In {"SnapshotLoader.ini", "Schedules.xml", "Exclusions.xml", "FileLevelFolders.xml", "WinSCPSourceFiles.xml"}
+            File.Delete(Path.Combine(sDir, sFile))
+        Next
+        File.WriteAllLines(Path.Combine(sDir, "SnapshotLoader.ini"), New String() {"[Settings]", "gsWebService=127.0.0.1:8081",
+            "gbWebServiceOverWriteSecurity=True", "gbWebServiceSecure=False", "txtVmWareIP=127.0.0.1"}.Concat(asIniLines))
+        Dim oForm As New Snapshot_Loader.frmLoader
+        oForm.Show()
+        Return oForm
+    End Function
+
+    ''' <summary>Brings the button's tab to the front, as a user would, and clicks it.</summary>
+    Friend Sub ClickOn(ByVal oButton As Button)
+        Dim oParent As Control = oButton.Parent
+        Do Until oParent Is Nothing OrElse TypeOf oParent Is TabPage
+            oParent = oParent.Parent
+        Loop
+        If oParent IsNot Nothing Then DirectCast(oParent.Parent, TabControl).SelectedTab = DirectCast(oParent, TabPage)
+        oButton.PerformClick()
+    End Sub
+
+    ''' <summary>Lets the forms' timers and events run for a while.</summary>
+    Friend Sub Pump(ByVal dSeconds As Double)
+        Dim dEnd As Date = Now.AddSeconds(dSeconds)
+        Do While Now < dEnd
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    Friend Function NewTempFolder(ByVal sPrefix As String) As String
+        Dim sDir As String = Path.Combine(Path.GetTempPath(), sPrefix & "_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(sDir)
+        Return sDir
+    End Function
+
 End Module

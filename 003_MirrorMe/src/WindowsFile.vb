@@ -292,7 +292,9 @@ Module WindowsFile
             Else
                 oStartInfo = New ProcessStartInfo
                 oStartInfo.UseShellExecute = True
-                oStartInfo.FileName = sProgram
+                ' A program file is named by its full path, so that a path of mixed separators
+                ' still finds the program's own .config beside it.
+                oStartInfo.FileName = If(File.Exists(sProgram), New FileInfo(sProgram).FullName, sProgram)
                 oStartInfo.Arguments = sParameters
                 oStartInfo.WindowStyle = ProcessWindowStyle.Normal
                 If sWorkingFolder <> "" Then oStartInfo.WorkingDirectory = sWorkingFolder

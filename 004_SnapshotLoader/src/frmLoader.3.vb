@@ -94,7 +94,7 @@ Partial Public Class frmLoader
                     If bWriteToLog Then AddEntryToSnapShotLog(Format(Now, "yyyy-MM-dd HH:mm:ss") & " Verifying that there is enough space to execute the mirror " & vbCrLf, 7)
                     bOkayToContinueInternal = False
                     'check to make sure we have room on the target.
-                    lFreeSpace = WindowsFile.FreeSpaceOnHD(sSourceMirrorName)
+                    lFreeSpace = WindowsFile.FreeSpaceOnHD(sSourceMirrorName.Substring(0, 1))
                     'add up all the files marked delete and add that back to the free space 
                     'since we are deleting them
                     lFreeSpace = CLng(lFreeSpace + SpaceUsedByList(lstTarget, Function_e.ToBeDeleted_e))

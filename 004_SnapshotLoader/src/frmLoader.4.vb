@@ -577,6 +577,7 @@ Partial Public Class frmLoader
                             If DateDiff(DateInterval.Second, dTS, Now) < 5 Then
                                 If MyItem.Text = "True" Then
                                     ExecuteBackupFromListItem(MyItem)
+                                    bWasChanged = True
                                 Else
                                     WriteToProgramLog("Would have ran but job is disabled.")
                                     Debug.Print("no")

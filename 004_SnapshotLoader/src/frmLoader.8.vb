@@ -109,6 +109,8 @@ Partial Public Class frmLoader
                 Next
                 sArguments &= " " & DoubleQuoteMyPath("--exclude:" & String.Join(",", lstFolders))
             End If
+            ' Where paths take "/", the command line is read by shell rules, in which "\" escapes.
+            If Path.DirectorySeparatorChar = "/"c Then sArguments = sArguments.Replace("\", "/")
             LogNow("Running " & txtExePath.Text & " " & sArguments)
 
             Dim oStartInfo As New ProcessStartInfo(txtExePath.Text, sArguments)

@@ -40,7 +40,7 @@ Module modREST
 
         Try
 
-            Dim sURL As String = gsWebService & "check.php"
+            Dim sURL As String = "http" & IIf(UseSecure, "s", "") & "://" & gsWebService & "/sugarcrm/rest/check.php"
 
 
             Using oOldWebClient As New System.Net.WebClient

@@ -1,0 +1,3 @@
+<?php
+// Answers 2 while the service is up.
+echo '2';

@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Starts the local services SnapshotLoader's tests talk to, each on this machine only:
 #   MariaDB with stubs/rest/schema.sql, the web service's stand-in on http://127.0.0.1:8081,
-#   and an sshd on 127.0.0.1:2222 with a throwaway host key (/tmp/loader-sshd) and user loadertest/loadertest.
+#   and an sshd on 127.0.0.1:22 with a throwaway host key (/tmp/loader-sshd) and user loadertest/loadertest.
 set -euo pipefail
 cd "$(dirname "$0")/.."
 
@@ -24,7 +24,7 @@ if [ ! -f $dir/sshd.pid ] || ! kill -0 "$(cat $dir/sshd.pid)" 2>/dev/null; then
   mkdir -p $dir /run/sshd
   [ -f $dir/ssh_host_ed25519_key ] || ssh-keygen -q -t ed25519 -N '' -f $dir/ssh_host_ed25519_key
   cat > $dir/sshd_config <<CONF
-Port 2222
+Port 22
 ListenAddress 127.0.0.1
 HostKey $dir/ssh_host_ed25519_key
 PidFile $dir/sshd.pid

@@ -143,7 +143,7 @@ Module modLoader
         Dim bReturn As Boolean = False
         Try
             Dim sSC As String = Environment.ExpandEnvironmentVariables("%windir%\system32\sc.exe")
-            If Not File.Exists(sSC) Then sSC = gsAppPath & "\sc.exe"
+            If Not File.Exists(sSC) Then sSC = New FileInfo(gsAppPath & "\sc.exe").FullName
             Dim oStartInfo As New ProcessStartInfo(sSC, sArguments)
             oStartInfo.UseShellExecute = False
             oStartInfo.CreateNoWindow = True

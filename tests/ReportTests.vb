@@ -48,16 +48,18 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub CheckNewVersionIsTrueOnlyForANewerVersion()
+    Public Sub CheckNewVersionIsTrueOnlyForANewerVersionWhichUpdateEXEOnlyFetches()
         Dim oMine As Version = GetType(frmLoader).Assembly.GetName().Version
         Using oForm As frmLoader = NewLoader()
             Dim oLatest As New modUpdate.Version_Struc
             RESTUpdateFromQuery("DELETE FROM tblVersion")
-            RESTUpdateFromQuery("INSERT INTO tblVersion VALUES (" & oMine.Major & ", " & oMine.Minor & ", " & oMine.Build & ", " & oMine.Revision & ", 'http://127.0.0.1:8081/check.php')")
+            RESTUpdateFromQuery("INSERT INTO tblVersion VALUES (" & oMine.Major & ", " & oMine.Minor & ", " & oMine.Build & ", " & oMine.Revision & ", 'http://127.0.0.1:8081/sugarcrm/rest/check.php')")
             Assert.False(CheckNewVersion(oLatest))
             RESTUpdateFromQuery("UPDATE tblVersion SET LatestBuild = LatestBuild + 1")
             Assert.True(CheckNewVersion(oLatest))
             Assert.Equal(oMine.Build + 1, oLatest.c_Build)
+            Assert.True(UpdateEXEOnly())
+            Assert.Equal("2", File.ReadAllText(Path.Combine(Path.GetTempPath(), "SnapshotLoaderUpdate.exe")))
         End Using
     End Sub
 

@@ -19,6 +19,7 @@ Public Class WinSCPTests
     <Fact>
     Public Sub TestConnectionTrustsOnlyTheRightHostKeyAndPassword()
         Using oForm As frmLoader = NewWinSCPLoader(LocalFingerprint(), "SCP")
+            Assert.Equal(1, oForm.cboWinSCPProtocol.SelectedIndex)
             oForm.txtVmWarePassword.Text = "loadertest"
             ClickOn(oForm.cmdVmWareConnect)
             Assert.Equal("Connected", oForm.lblWinSCPTestResult.Text)

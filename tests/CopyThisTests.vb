@@ -5,8 +5,7 @@ Public Class CopyThisTests
 
     ''' <summary>Two source files in a new folder, saved with the target as CopyThis's settings.</summary>
     Private Shared Function SaveTwoFilesToCopy(ByRef sTarget As String) As String()
-        Dim sDir As String = Path.Combine(Path.GetTempPath(), "copythis_" & Guid.NewGuid.ToString("N"))
-        Directory.CreateDirectory(sDir)
+        Dim sDir As String = NewTempFolder("copythis")
         Dim asFiles() As String = {Path.Combine(sDir, "a.txt"), Path.Combine(sDir, "b.txt")}
         File.WriteAllText(asFiles(0), "first")
         File.WriteAllText(asFiles(1), "second")

@@ -5,7 +5,7 @@ Public Class MirrorMeTests
 
     ''' <summary>A new source folder holding a file and a subfolder with a file, and a target path beside it.</summary>
     Friend Shared Function MakeSourceFolder(ByRef sTarget As String) As String
-        Dim sDir As String = Path.Combine(Path.GetTempPath(), "mirror_" & Guid.NewGuid.ToString("N"))
+        Dim sDir As String = NewTempFolder("mirror")
         Directory.CreateDirectory(Path.Combine(sDir, "src", "sub"))
         File.WriteAllText(Path.Combine(sDir, "src", "a.txt"), "a")
         File.WriteAllText(Path.Combine(sDir, "src", "sub", "b.txt"), "b")

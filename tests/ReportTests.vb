@@ -67,7 +67,7 @@ Public Class ReportTests
     Public Sub CheckInAndTheProtocolTestReachTheService()
         Using oForm As frmLoader = NewLoader()
             ClickOn(oForm.cmdCheckIn)
-            Pump(1.5)
+            Wait(2)
             Assert.Equal("Checked in with 127.0.0.1:8081", oForm.lblStatus.Text)
             oForm.chkForceProtocols.Checked = False
             oForm.chkSecureConnection.Checked = True

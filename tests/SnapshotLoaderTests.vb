@@ -124,7 +124,7 @@ Public Class SnapshotLoaderTests
             oDue.SubItems(8).Text = Format(dDue, "yyyy-MM-dd HH:mm")
             oDue.SubItems(13).Text = sTarget
             SaveSchedules(oForm.lstSchedules)
-            Pump((dDue - Now).TotalSeconds + 3)
+            Wait(CInt(Math.Ceiling((dDue - Now).TotalSeconds)) + 3)
             Assert.True(File.Exists(Path.Combine(sTarget, "SET1", "FULL", "C.sna")))
             oDue = oForm.lstSchedules.Items(1)
             Assert.True(CDate(oDue.SubItems(8).Text) > Now)

@@ -44,15 +44,6 @@ Friend Module TestHelpers
         oButton.PerformClick()
     End Sub
 
-    ''' <summary>Lets the forms' timers and events run for a while.</summary>
-    Friend Sub Pump(ByVal dSeconds As Double)
-        Dim dEnd As Date = Now.AddSeconds(dSeconds)
-        Do While Now < dEnd
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
     Friend Function NewTempFolder(ByVal sPrefix As String) As String
         Dim sDir As String = Path.Combine(Path.GetTempPath(), sPrefix & "_" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(sDir)

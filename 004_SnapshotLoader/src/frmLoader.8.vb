@@ -14,7 +14,6 @@ Partial Public Class frmLoader
             txtSendLog.AppendText(sText)
             If lblLogFile.Text.Trim <> "" Then
                 File.AppendAllText(lblLogFile.Text, sText)
-                CreateMyFolder(gsAppPath & "\Logs")
                 File.AppendAllText(gsAppPath & "\Logs\" & Path.GetFileName(lblLogFile.Text.Replace("\", "/")), sText)
             End If
         Catch ex As Exception
@@ -45,6 +44,7 @@ Partial Public Class frmLoader
             Dim sSetFolder As String = BackSlashMyPath(txtTargetLocation.Text) & "SET" & cboBackupSet.Text
             Dim sTypeFolder As String = sSetFolder & "\" & cboBackupType.Text
             CreateMyFolder(sTypeFolder & "\Logs")
+            CreateMyFolder(gsAppPath & "\Logs")
             lblLogFile.Text = sTypeFolder & "\Logs\" & Format(Now, "yyyy-MM-dd_HH-mm-ss") & "_SET" & cboBackupSet.Text & "_" & cboBackupType.Text & ".txt"
             LogNow("Starting the Backup of SET" & cboBackupSet.Text & " " & cboBackupType.Text & " to " & sTypeFolder)
             If chkDriveMapping.Checked Then LogNow("Mapping " & txtNetworkShare.Text & ": " & lblStatus.Text)

@@ -1,7 +1,7 @@
 Public Class frmBackupLogs
     Private msModuleName As String = "frmBackupLogs"
     Private Sub frmBackupLogs_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-
+        Call LoadTheList()
     End Sub
     Private Sub LoadTheList()
         Try
@@ -34,7 +34,32 @@ Public Class frmBackupLogs
     End Sub
 
     Private Sub ListView1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListView1.SelectedIndexChanged
+        Try
+            If ListView1.SelectedItems.Count > 0 Then
+                Dim lst As ListViewItem = ListView1.SelectedItems(0)
+                txtLogPath.Text = lst.SubItems(3).Text
+                txtDateCreated.Text = lst.SubItems(1).Text
+                txtDateModified.Text = lst.SubItems(2).Text
+                Call ReloadTheLog()
+            End If
+        Catch ex As Exception
+            WriteToErrorLog(msModuleName, "ListView1_SelectedIndexChanged", ex.Message, CLng(Erl()))
+        End Try
+    End Sub
 
+    Private Sub btnReload_Click(sender As Object, e As EventArgs) Handles btnReload.Click
+        Call ReloadTheLog()
+    End Sub
+
+    ''' <summary>
+    ''' Reads the log named in txtLogPath into txtLog.
+    ''' </summary>
+    Private Sub ReloadTheLog()
+        Try
+            txtLog.Text = System.IO.File.ReadAllText(txtLogPath.Text)
+        Catch ex As Exception
+            WriteToErrorLog(msModuleName, "ReloadTheLog", ex.Message, CLng(Erl()))
+        End Try
     End Sub
 
     Private Sub ListView1_ColumnClick(sender As Object, e As ColumnClickEventArgs) Handles ListView1.ColumnClick

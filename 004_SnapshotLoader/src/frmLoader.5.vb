@@ -143,7 +143,7 @@ Partial Public Class frmLoader
         Try
             Dim sSource = My.Computer.Clipboard.GetText()
 
-            Dim sLines = sSource.Split(ControlChars.Cr)
+            Dim sLines = sSource.Split(New String() {vbCrLf, vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
 
             For Each sLine In sLines
 
@@ -162,6 +162,7 @@ Partial Public Class frmLoader
                     lstSourceFiles.Items.Add(oLine)
                 End If
             Next
+            Call SetVmWareSourceListCount()
             Exit Sub
 
         Catch ex As Exception
@@ -245,6 +246,7 @@ Partial Public Class frmLoader
 
     Private Sub cmdVmWareClearList_Click(sender As Object, e As EventArgs) Handles cmdVmWareClearList.Click
         lstSourceFiles.Items.Clear()
+        Call SetVmWareSourceListCount()
     End Sub
 
     Private Sub cmdOpenWinSCP_Click(sender As Object, e As EventArgs) Handles cmdOpenWinSCP.Click

@@ -274,4 +274,29 @@ Partial Public Class frmLoader
 
 #End Region
 
+
+#Region "Toolbar"
+
+    Private Sub cmdLog_Click(sender As Object, e As EventArgs) Handles cmdLog.Click
+        ViewFile(sLogFile)
+    End Sub
+
+    Private Sub cmdAbout_Click(sender As Object, e As EventArgs) Handles cmdAbout.Click
+        MsgBox(Me.Text, MsgBoxStyle.Information, "About")
+    End Sub
+
+    ''' <summary>
+    ''' Shows a text file in frmViewer.
+    ''' </summary>
+    Private Sub ViewFile(ByVal sFile As String)
+        Try
+            Dim oViewer As New frmViewer
+            oViewer.LoadTheForm(File.ReadAllText(sFile))
+        Catch ex As Exception
+            WriteToErrorLog(msModuleName, "ViewFile", ex.Message, Erl)
+        End Try
+    End Sub
+
+#End Region
+
 End Class

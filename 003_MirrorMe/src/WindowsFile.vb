@@ -109,8 +109,8 @@ Module WindowsFile
             Dim SFO2 As New SHFILEOPSTRUCT
             SFO2.hwnd = MyForm.Handle.ToInt32
             SFO2.wFunc = FO_Func.FO_COPY
-            SFO2.pFrom = source
-            SFO2.pTo = destination
+            SFO2.pFrom = source + vbNullChar + vbNullChar
+            SFO2.pTo = destination + vbNullChar + vbNullChar
             SFO2.fFlags = 529
             Dim ires As Integer = SHFileOperation(SFO2)
             CopyMyFile2 = True

@@ -4,9 +4,9 @@ Module modNetworking
 
     ''' <summary>
     ''' The ANSI entry point is used, so the credentials and NETRESOURCE strings go across as ANSI
-    ''' text.
+    ''' text; the credentials as plain strings, so that Nothing goes as a null pointer.
     ''' </summary>
-    Public Declare Function WNetAddConnection2 Lib "mpr.dll" Alias "WNetAddConnection2A" (ByRef lpNetResource As NETRESOURCE, ByVal lpPassword As String, ByVal lpUserName As String, ByVal dwFlags As Integer) As Integer
+    Public Declare Function WNetAddConnection2 Lib "mpr.dll" Alias "WNetAddConnection2A" (ByRef lpNetResource As NETRESOURCE, <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpPassword As String, <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpUserName As String, ByVal dwFlags As Integer) As Integer
     ''' <summary>
     ''' In UnmapDrive, fForce receives True, which converts to -1; any nonzero value forces the
     ''' disconnect.

@@ -5,11 +5,10 @@ Partial Public Class frmLoader
         Dim bInternalMirror As Boolean = False
 
         Dim sMirrorSource As String = BackSlashMyPath(txtTargetLocation.Text) & "SET" & cboMirrorSet.Text
-        ' This path ends in the backup type when only the current job is mirrored, while the
-        ' target path ends in the mirror type. The scan below uses sMirrorSource without that
-        ' suffix.
-        Dim sMirrorSource2 As String = BackSlashMyPath(txtTargetLocation.Text) & "SET" & cboMirrorSet.Text & IIf(optMirrorOnlyCurrentJob.Checked, "\" & cboBackupType.Text, "")
-        Dim sMirrorTarget2 As String = BackSlashMyPath(txtMirror.Text) & "SET" & cboMirrorSet.Text & IIf(optMirrorOnlyCurrentJob.Checked, "\" & cboMirrorType.Text, "")
+        ' Both paths end in the mirror type when only the current job is mirrored, as the scan
+        ' below does.
+        Dim sMirrorSource2 As String = MirrorSetFolder(txtTargetLocation.Text)
+        Dim sMirrorTarget2 As String = MirrorSetFolder(txtMirror.Text)
 
         ' These settings are written before the drive is mapped. They are in place even if a later
         ' step stops the mirror.
@@ -62,12 +61,10 @@ Partial Public Class frmLoader
 
             'in case they only want to mirror specific folders.
             If optMirrorOnlyCurrentJob.Checked Then
-                ' DIFF is appended to the scanned source and target paths only for a DIFF mirror
-                ' of the current job. A FULL mirror compares the whole set folders.
-                If cboMirrorType.Text = "DIFF" Then
-                    sMirrorSource = sMirrorSource & "\DIFF"
-                    sTargetMirrorName = sTargetMirrorName & "\DIFF"
-                End If
+                ' The mirror type is appended to the scanned source and target paths, so the scan
+                ' covers the folders MirrorMe copies.
+                sMirrorSource = sMirrorSource & "\" & cboMirrorType.Text
+                sTargetMirrorName = sTargetMirrorName & "\" & cboMirrorType.Text
             End If
 
             'Get List of all Files to copy and all files on target.
@@ -451,9 +448,9 @@ Partial Public Class frmLoader
             sTarget = ""
             Dim bIncremental As Boolean = False
 
-            ' The DIFF folder is inserted into target paths only when a DIFF mirror is limited to
+            ' The mirror type's folder is inserted into target paths when the mirror is limited to
             ' the current job, matching the paths scanned in InternalMirror.
-            If optMirrorOnlyCurrentJob.Checked And cboMirrorType.Text = "DIFF" Then
+            If optMirrorOnlyCurrentJob.Checked Then
                 bIncremental = True
             End If
 
@@ -462,7 +459,7 @@ Partial Public Class frmLoader
                     ' Only rows whose action column reads exactly "Copy" are included. The match
                     ' is case-sensitive.
                     sSource = sSource & lstItem.SubItems(4).Text & "\" & lstItem.SubItems(0).Text & vbNullChar
-                    sTarget = sTarget & BackSlashMyPath(txtMirror.Text) & "SET" & cboMirrorSet.Text & IIf(bIncremental, "\DIFF", "") & lstItem.SubItems(5).Text & "\" & lstItem.SubItems(0).Text & vbNullChar
+                    sTarget = sTarget & BackSlashMyPath(txtMirror.Text) & "SET" & cboMirrorSet.Text & IIf(bIncremental, "\" & cboMirrorType.Text, "") & lstItem.SubItems(5).Text & "\" & lstItem.SubItems(0).Text & vbNullChar
                 End If
             Next
 

@@ -23,7 +23,7 @@ Partial Public Class frmLoader
             End If
 20:
             ' The share is always parsed from txtMirror.Text, not from sTargetFolder.
-            If sTargetFolder.Substring(0, 1) = "\" Then
+            If sTargetFolder.StartsWith("\\") Then
 
 25:
                 ' InStr is 1-based, and starting at 3 skips the leading "\\". For

@@ -491,7 +491,8 @@ Partial Public Class frmLoader
 
             Else
                 Dim oLi As New ListViewItem
-                oLi.Text = oDlg.SelectedPath
+                ' Kept in the backslash form the program uses, whatever separator the dialog gives.
+                oLi.Text = oDlg.SelectedPath.Replace("/", "\")
                 oLi.SubItems.Add("")
                 lstFileLevelSourceFolders.Items.Add(oLi)
             End If

@@ -235,10 +235,15 @@ Partial Public Class frmLoader
         Return oDialog.ShowDialog(Me) = DialogResult.OK
     End Function
 
-    Private Sub BrowseMyFolder2(ByVal oDialog As FolderBrowserDialog, ByRef sPath As String)
+    ''' <summary>
+    ''' True when a folder was chosen; it comes back in the backslash form the program uses.
+    ''' </summary>
+    Private Function BrowseMyFolder2(ByVal oDialog As FolderBrowserDialog, ByRef sPath As String) As Boolean
         oDialog.SelectedPath = sPath
-        If oDialog.ShowDialog(Me) = DialogResult.OK Then sPath = oDialog.SelectedPath
-    End Sub
+        If oDialog.ShowDialog(Me) <> DialogResult.OK Then Return False
+        sPath = oDialog.SelectedPath.Replace("/", "\")
+        Return True
+    End Function
 
     Private Sub SetVmWareSourceListCount()
         lblVmWareListCount.Text = CStr(lstSourceFiles.Items.Count)

@@ -275,6 +275,42 @@ Partial Public Class frmLoader
 #End Region
 
 
+#Region "Backup Settings and Mirror"
+
+    ''' <summary>
+    ''' The "&lt;" buttons beside the folder boxes.
+    ''' </summary>
+    Private Sub cmdBrowseFolder_Click(sender As Object, e As EventArgs) Handles cmdTargetLocation.Click, cmdNetworkShare.Click, cmdMirror.Click
+        Dim oTextBox As TextBox = If(sender Is cmdTargetLocation, txtTargetLocation, If(sender Is cmdNetworkShare, txtNetworkShare, txtMirror))
+        BrowseMyFolder2(FolderBrowserDialog1, oTextBox.Text)
+    End Sub
+
+    ''' <summary>
+    ''' The folder a mirror works on under a root: SET and the mirror set, and the mirror type's
+    ''' folder when only the current job is mirrored.
+    ''' </summary>
+    Private Function MirrorSetFolder(ByVal sRoot As String) As String
+        Return BackSlashMyPath(sRoot) & "SET" & cboMirrorSet.Text & IIf(optMirrorOnlyCurrentJob.Checked, "\" & cboMirrorType.Text, "")
+    End Function
+
+    Private Sub cmdMirrorScan_Click(sender As Object, e As EventArgs) Handles cmdMirrorScan.Click
+        If ScanFilesToCopy(MirrorSetFolder(txtTargetLocation.Text), MirrorSetFolder(txtMirror.Text)) Then
+            SetStatus("Scan complete. Found " & lstSource.Items.Count & " files in the source and " & lstTarget.Items.Count & " in the target")
+        Else
+            SetStatus("Scan failed", Color.LightPink)
+        End If
+    End Sub
+
+    Private Sub cmdAnalyze_Click(sender As Object, e As EventArgs) Handles cmdAnalyze.Click
+        If AnalyzeLists() Then
+            SetStatus("Analysed lists: " & SpaceUsedByList(lstSource, Function_e.ToBeCopied_e) & " bytes to copy, " & SpaceUsedByList(lstTarget, Function_e.ToBeDeleted_e) & " bytes to delete")
+        Else
+            SetStatus("Analysis failed", Color.LightPink)
+        End If
+    End Sub
+
+#End Region
+
 #Region "Toolbar"
 
     Private Sub cmdLog_Click(sender As Object, e As EventArgs) Handles cmdLog.Click

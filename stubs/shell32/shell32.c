@@ -203,7 +203,8 @@ int SHFileOperationA(SHFILEOPSTRUCTA *op)
 {
     char from[PATH_MAX], dest[PATH_MAX] = "", firstDest[PATH_MAX] = "";
     const char *pFrom = op->pFrom, *pTo = op->pTo;
-    int rc = 0, count = 0, multi = (op->fFlags & FOF_MULTIDESTFILES) != 0;
+    /* A delete has no destinations: the shell ignores FOF_MULTIDESTFILES for it. */
+    int rc = 0, count = 0, multi = (op->fFlags & FOF_MULTIDESTFILES) != 0 && op->wFunc != FO_DELETE;
     op->fAnyOperationsAborted = 0;
     if (!pFrom) return 2;
     if (pTo && next_entry(pTo, firstDest) == NULL) firstDest[0] = 0;

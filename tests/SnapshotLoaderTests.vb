@@ -108,8 +108,8 @@ Public Class SnapshotLoaderTests
     Public Sub ADueScheduleEntryRunsAndALongMissedOneMovesToItsNextTime()
         Dim sTarget As String = ""
         Using oForm As frmLoader = NewBackupLoader(sTarget)
-            ' The designer's sample row stays while no Schedules.xml exists.
-            oForm.lstSchedules.Items.Clear()
+            ' A fresh start: no Schedules.xml, so the scheduler sees only the entries added here.
+            Dim lLogLength As Long = If(File.Exists(MirrorMe.sLogFile), New FileInfo(MirrorMe.sLogFile).Length, 0)
             oForm.AddEntryToolStripMenuItem.PerformClick()
             oForm.AddEntryToolStripMenuItem.PerformClick()
             Dim oMissed As ListViewItem = oForm.lstSchedules.Items(0)
@@ -122,7 +122,6 @@ Public Class SnapshotLoaderTests
             Loop
             Dim dDue As Date = Now.Date.AddHours(Now.Hour).AddMinutes(Now.Minute + 1)
             oDue.SubItems(8).Text = Format(dDue, "yyyy-MM-dd HH:mm")
-            oDue.SubItems(13).Text = sTarget
             SaveSchedules(oForm.lstSchedules)
             Wait(CInt(Math.Ceiling((dDue - Now).TotalSeconds)) + 3)
             Assert.True(File.Exists(Path.Combine(sTarget, "SET1", "FULL", "C.sna")))
@@ -130,6 +129,7 @@ Public Class SnapshotLoaderTests
             Assert.True(CDate(oDue.SubItems(8).Text) > Now)
             Assert.True(CDate(oForm.lstSchedules.Items(0).SubItems(8).Text) > Now)
             Assert.Equal("", oDue.SubItems(10).Text)
+            Assert.DoesNotContain("TimerSchedule_Tick", File.ReadAllText(MirrorMe.sLogFile).Substring(CInt(lLogLength)))
         End Using
     End Sub
 

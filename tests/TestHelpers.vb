@@ -34,14 +34,46 @@ Friend Module TestHelpers
         Return oForm
     End Function
 
-    ''' <summary>Brings the button's tab to the front, as a user would, and clicks it.</summary>
-    Friend Sub ClickOn(ByVal oButton As Button)
-        Dim oParent As Control = oButton.Parent
+    ''' <summary>Brings the control's tab to the front, as a user would.</summary>
+    Friend Sub ShowTabOf(ByVal oControl As Control)
+        Dim oParent As Control = oControl.Parent
         Do Until oParent Is Nothing OrElse TypeOf oParent Is TabPage
             oParent = oParent.Parent
         Loop
         If oParent IsNot Nothing Then DirectCast(oParent.Parent, TabControl).SelectedTab = DirectCast(oParent, TabPage)
+    End Sub
+
+    ''' <summary>Brings the button's tab to the front and clicks it.</summary>
+    Friend Sub ClickOn(ByVal oButton As Button)
+        ShowTabOf(oButton)
         oButton.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Runs the action and answers the modal dialogs it opens, in turn, as a user would: each
+    ''' answer is typed into the dialog's text boxes, then its OK or Yes button is pressed.
+    ''' </summary>
+    Friend Sub AnswerDialogs(ByVal oAction As Action, ByVal ParamArray asAnswers() As String)
+        Dim oAnswers As New Queue(Of String)(asAnswers)
+        Using oTimer As New Timer With {.Interval = 200}
+            AddHandler oTimer.Tick,
+                Sub()
+                    Dim oDialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal)
+                    If oDialog Is Nothing OrElse oAnswers.Count = 0 Then Return
+                    Dim sAnswer As String = oAnswers.Dequeue()
+                    Dim lstControls As New List(Of Control)({oDialog})
+                    For i As Integer = 0 To Integer.MaxValue
+                        If i >= lstControls.Count Then Exit For
+                        lstControls.AddRange(lstControls(i).Controls.Cast(Of Control))
+                    Next
+                    For Each oText As TextBox In lstControls.OfType(Of TextBox)
+                        oText.Text = sAnswer
+                    Next
+                    lstControls.OfType(Of Button).First(Function(b) {"OK", "Yes"}.Contains(b.Text.Replace("&", ""))).PerformClick()
+                End Sub
+            oTimer.Start()
+            oAction()
+        End Using
     End Sub
 
     Friend Function NewTempFolder(ByVal sPrefix As String) As String

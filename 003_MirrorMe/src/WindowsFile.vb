@@ -287,7 +287,17 @@ Module WindowsFile
                 sBatchFile = System.IO.Path.GetTempPath & "\SnapshotMirror.bat"
                 sThisText = sProgram.Trim & " " & sParameters.Trim
                 If WriteTextToFile(sThisText, sBatchFile) Then
-                    oResult = Shell(sBatchFile, AppWinStyle.NormalFocus, True, If(iTimeOut > 0, iTimeOut, -1))
+                    If Path.DirectorySeparatorChar = "/"c Then
+                        ' Where paths take "/", /bin/sh runs the batch file, with no CR at its
+                        ' line end. As Shell does, 0 means it finished within the wait.
+                        File.WriteAllText(sBatchFile, sThisText & vbLf)
+                        oStartInfo = New ProcessStartInfo("/bin/sh", DoubleQuoteMyPath(sBatchFile.Replace("\", "/")))
+                        oStartInfo.UseShellExecute = False
+                        oProcess = Process.Start(oStartInfo)
+                        oResult = If(oProcess.WaitForExit(If(iTimeOut > 0, iTimeOut, -1)), 0, oProcess.Id)
+                    Else
+                        oResult = Shell(sBatchFile, AppWinStyle.NormalFocus, True, If(iTimeOut > 0, iTimeOut, -1))
+                    End If
                 End If
             Else
                 oStartInfo = New ProcessStartInfo

@@ -682,6 +682,7 @@ Partial Public Class frmLoader
             If lstSchedules.SelectedItems.Count > 0 Then
                 Dim SelectedScheduleItem As ListViewItem = lstSchedules.SelectedItems(0)
                 ResetMyScheduleLI(SelectedScheduleItem)
+                SaveSchedules(lstSchedules)
             End If
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "ResetToolStripMenuItem_Click", ex.Message, Erl)

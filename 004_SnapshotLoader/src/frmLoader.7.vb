@@ -12,6 +12,8 @@ Partial Public Class frmLoader
             msIniFileName = gsAppPath & "\" & My.Application.Info.AssemblyName & ".ini"
             Me.Text = My.Application.Info.AssemblyName & ", v." & My.Application.Info.Version.ToString
             LoadSettings()
+            ' The designer's sample row is no schedule.
+            lstSchedules.Items.Clear()
             LoadSchedules(lstSchedules)
             WriteToProgramLog("Program started")
         Catch ex As Exception

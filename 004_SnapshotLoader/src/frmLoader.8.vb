@@ -169,6 +169,9 @@ Partial Public Class frmLoader
     Private Sub AddEntryToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AddEntryToolStripMenuItem.Click
         Dim li As ListViewItem = Nothing
         If MakeNewSchedItem(li) Then
+            li.SubItems(ListCol_e.Set_e).Text = cboBackupSet.Text
+            li.SubItems(ListCol_e.Type_e).Text = cboBackupType.Text
+            li.SubItems(13).Text = txtTargetLocation.Text
             lstSchedules.Items.Add(li)
             SaveSchedules(lstSchedules)
         End If
@@ -274,8 +277,90 @@ Partial Public Class frmLoader
 
 #End Region
 
+#Region "Schedule List"
+
+    Private Sub EnableToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EnableToolStripMenuItem.Click, DisableToolStripMenuItem.Click
+        For Each li As ListViewItem In lstSchedules.SelectedItems
+            li.Text = CStr(sender Is EnableToolStripMenuItem)
+        Next
+        SaveSchedules(lstSchedules)
+    End Sub
+
+    Private Sub DeleteEntryToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DeleteEntryToolStripMenuItem.Click
+        If RemoveSelectedRows(lstSchedules) Then SaveSchedules(lstSchedules)
+    End Sub
+
+    ''' <summary>
+    ''' Asks for task name, set, type, run on, every Nth week, run at and starting on in turn (an
+    ''' empty answer keeps the value), then sets the next run from them.
+    ''' </summary>
+    Private Sub EditEntryToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EditEntryToolStripMenuItem.Click
+        Try
+            If lstSchedules.SelectedItems.Count > 0 Then
+                Dim li As ListViewItem = lstSchedules.SelectedItems(0)
+                For iColumn As Integer = ListCol_e.TaskName_e To ListCol_e.StartOn_e
+                    Dim sValue As String = InputBox("Enter " & lstSchedules.Columns(iColumn).Text, "Edit Entry", li.SubItems(iColumn).Text)
+                    If sValue <> "" Then li.SubItems(iColumn).Text = sValue
+                Next
+                li.SubItems(ListCol_e.NextRun_e).Text = Format(NextScheduledTime(li.SubItems(7).Text, li.SubItems(6).Text, li.SubItems(5).Text, li.SubItems(4).Text), "yyyy-MM-dd HH:mm")
+                SaveSchedules(lstSchedules)
+            End If
+        Catch ex As Exception
+            WriteToErrorLog(msModuleName, "EditEntryToolStripMenuItem_Click", ex.Message, Erl)
+        End Try
+    End Sub
+
+    Private Sub RunNowToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RunNowToolStripMenuItem.Click
+        If lstSchedules.SelectedItems.Count > 0 Then
+            ExecuteBackupFromListItem(lstSchedules.SelectedItems(0))
+            SaveSchedules(lstSchedules)
+            TimerSchedule.Enabled = True
+        End If
+    End Sub
+
+    Private Sub ViewBackupLogToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ViewBackupLogToolStripMenuItem.Click
+        If lstSchedules.SelectedItems.Count > 0 Then ViewFile(lstSchedules.SelectedItems(0).SubItems(ListCol_e.BackupLog).Text)
+    End Sub
+
+#End Region
 
 #Region "Backup Settings and Mirror"
+
+    Private Sub cmdAddExclusion_Click(sender As Object, e As EventArgs) Handles cmdAddExclusion.Click
+        ' The dialog opens on the folder chosen last.
+        Dim sFolder As String = FolderBrowserDialog1.SelectedPath
+        If BrowseMyFolder2(FolderBrowserDialog1, sFolder) Then lstExclusions.Items.Add(sFolder)
+    End Sub
+
+    Private Sub EditToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EditToolStripMenuItem.Click
+        If lstExclusions.SelectedItems.Count > 0 Then
+            Dim sPath As String = InputBox("Enter Full Path", "Edit Selected Entry", lstExclusions.SelectedItems(0).Text)
+            If sPath <> "" Then lstExclusions.SelectedItems(0).Text = sPath
+        End If
+    End Sub
+
+    Private Sub DeleteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DeleteToolStripMenuItem.Click
+        RemoveSelectedRows(lstExclusions)
+    End Sub
+
+    ''' <summary>
+    ''' Removes the selected rows once the user confirms; True when rows were removed.
+    ''' </summary>
+    Private Function RemoveSelectedRows(ByVal oList As ListView) As Boolean
+        If oList.SelectedItems.Count = 0 OrElse Not ConfirmDelete("") Then Return False
+        For Each li As ListViewItem In oList.SelectedItems.Cast(Of ListViewItem).ToList
+            li.Remove()
+        Next
+        Return True
+    End Function
+
+    Private Sub cmdMapNow_Click(sender As Object, e As EventArgs) Handles cmdMapNow.Click
+        MapMyDriveNow(txtNetworkShare.Text, txtShareUserName.Text, txtSharePassword.Text)
+    End Sub
+
+    Private Sub cmdUnMap_Click(sender As Object, e As EventArgs) Handles cmdUnMap.Click
+        UnMapDriveUsingNet(If(optUseDriveLetter.Checked, cboDriveToMap.Text, txtNetworkShare.Text))
+    End Sub
 
     ''' <summary>
     ''' The "&lt;" buttons beside the folder boxes.
@@ -283,6 +368,14 @@ Partial Public Class frmLoader
     Private Sub cmdBrowseFolder_Click(sender As Object, e As EventArgs) Handles cmdTargetLocation.Click, cmdNetworkShare.Click, cmdMirror.Click
         Dim oTextBox As TextBox = If(sender Is cmdTargetLocation, txtTargetLocation, If(sender Is cmdNetworkShare, txtNetworkShare, txtMirror))
         BrowseMyFolder2(FolderBrowserDialog1, oTextBox.Text)
+    End Sub
+
+    Private Sub cmdExePath_Click(sender As Object, e As EventArgs) Handles cmdExePath.Click
+        If BrowseMyFile(OpenFileDialog1, txtExePath.Text, "") Then txtExePath.Text = OpenFileDialog1.FileName
+    End Sub
+
+    Private Sub cmdOpenSnapshot_Click(sender As Object, e As EventArgs) Handles cmdOpenSnapshot.Click
+        RunMyProcess(txtExePath.Text, "", False, False)
     End Sub
 
     ''' <summary>

@@ -62,10 +62,11 @@ Friend Module TestHelpers
                     If oDialog Is Nothing OrElse oAnswers.Count = 0 Then Return
                     Dim sAnswer As String = oAnswers.Dequeue()
                     Dim lstControls As New List(Of Control)({oDialog})
-                    For i As Integer = 0 To Integer.MaxValue
-                        If i >= lstControls.Count Then Exit For
+                    Dim i As Integer = 0
+                    Do While i < lstControls.Count
                         lstControls.AddRange(lstControls(i).Controls.Cast(Of Control))
-                    Next
+                        i += 1
+                    Loop
                     For Each oText As TextBox In lstControls.OfType(Of TextBox)
                         oText.Text = sAnswer
                     Next

@@ -588,7 +588,7 @@ Partial Public Class frmLoader
 
                             Else
 141:
-                                Dim sNextDate As String = Format(NextScheduledTime(MyItem.SubItems(7).Text, MyItem.SubItems(6).Text, MyItem.SubItems(5).Text, MyItem.SubItems(4).Text), "yyyy-MM-dd HH:mm")
+                                Dim sNextDate As String = NextRunOf(MyItem)
 142:
                                 MyItem.SubItems(8).Text = sNextDate
 
@@ -653,7 +653,7 @@ Partial Public Class frmLoader
 136:
             ' The next run is computed after StartBackupProcedure returns, not at the original due
             ' time.
-            Dim sNextDate As String = Format(NextScheduledTime(li.SubItems(7).Text, li.SubItems(6).Text, li.SubItems(5).Text, li.SubItems(4).Text), "yyyy-MM-dd HH:mm")
+            Dim sNextDate As String = NextRunOf(li)
             li.SubItems(8).Text = sNextDate
 137:
             li.SubItems(12).Text = lblLogFile.Text

@@ -485,14 +485,13 @@ Partial Public Class frmLoader
 
             Dim oDlg As New FolderBrowserDialog
 
-            oDlg.ShowDialog()
+            Call BrowseMyFolder2(oDlg, sPath)
 
-            If oDlg.SelectedPath = "" Then
+            If sPath = "" Then
 
             Else
                 Dim oLi As New ListViewItem
-                ' Kept in the backslash form the program uses, whatever separator the dialog gives.
-                oLi.Text = oDlg.SelectedPath.Replace("/", "\")
+                oLi.Text = sPath
                 oLi.SubItems.Add("")
                 lstFileLevelSourceFolders.Items.Add(oLi)
             End If

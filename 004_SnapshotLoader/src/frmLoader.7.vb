@@ -217,6 +217,14 @@ Partial Public Class frmLoader
     End Sub
 
     ''' <summary>
+    ''' A schedule row's next run, "yyyy-MM-dd HH:mm", from its starting on, run at, every Nth
+    ''' week and run on columns.
+    ''' </summary>
+    Private Function NextRunOf(ByVal li As ListViewItem) As String
+        Return Format(NextScheduledTime(li.SubItems(ListCol_e.StartOn_e).Text, li.SubItems(ListCol_e.RunAt_e).Text, li.SubItems(ListCol_e.Week_e).Text, li.SubItems(ListCol_e.RunOn_e).Text), "yyyy-MM-dd HH:mm")
+    End Function
+
+    ''' <summary>
     ''' Connects the share with its credentials, to the drive letter of cboDriveToMap when
     ''' optUseDriveLetter is chosen.
     ''' </summary>

@@ -302,7 +302,7 @@ Partial Public Class frmLoader
                     Dim sValue As String = InputBox("Enter " & lstSchedules.Columns(iColumn).Text, "Edit Entry", li.SubItems(iColumn).Text)
                     If sValue <> "" Then li.SubItems(iColumn).Text = sValue
                 Next
-                li.SubItems(ListCol_e.NextRun_e).Text = Format(NextScheduledTime(li.SubItems(7).Text, li.SubItems(6).Text, li.SubItems(5).Text, li.SubItems(4).Text), "yyyy-MM-dd HH:mm")
+                li.SubItems(ListCol_e.NextRun_e).Text = NextRunOf(li)
                 SaveSchedules(lstSchedules)
             End If
         Catch ex As Exception

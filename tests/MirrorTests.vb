@@ -33,16 +33,24 @@ Public Class MirrorTests
     End Sub
 
     <Fact>
-    Public Sub OnlyCurrentJobMirrorsTheTypeFolderAlone()
+    Public Sub OnlyCurrentJobMirrorsTheWholeSetAfterAFullAndTheDiffFolderAfterADiff()
         Dim sSet As String = "", sMirror As String = ""
         Using oForm As frmLoader = NewMirrorLoader(sSet, sMirror, Path.Combine("FULL", "a.img"), Path.Combine("DIFF", "d.img"))
             oForm.optMirrorOnlyCurrentJob.Checked = True
             oForm.cboMirrorType.Text = "FULL"
             ClickOn(oForm.cmdCopyMirrorNow)
             Assert.Equal("Mirror Successful", oForm.lblStatus.Text)
+            Assert.True(File.Exists(Path.Combine(sMirror, "SET1", "FULL", "a.img")))
+            Assert.True(File.Exists(Path.Combine(sMirror, "SET1", "DIFF", "d.img")))
+
+            File.WriteAllText(Path.Combine(sMirror, "SET1", "FULL", "mirror_only.img"), "kept")
+            File.WriteAllText(Path.Combine(sSet, "DIFF", "e.img"), "e")
+            oForm.cboMirrorType.Text = "DIFF"
+            ClickOn(oForm.cmdCopyMirrorNow)
+            Assert.Equal("Mirror Successful", oForm.lblStatus.Text)
         End Using
-        Assert.True(File.Exists(Path.Combine(sMirror, "SET1", "FULL", "a.img")))
-        Assert.False(File.Exists(Path.Combine(sMirror, "SET1", "DIFF", "d.img")))
+        Assert.True(File.Exists(Path.Combine(sMirror, "SET1", "DIFF", "e.img")))
+        Assert.True(File.Exists(Path.Combine(sMirror, "SET1", "FULL", "mirror_only.img")))
     End Sub
 
     <Fact>
@@ -74,6 +82,21 @@ Public Class MirrorTests
                 Dim sName As String = oItem.Text.Substring(oItem.Text.LastIndexOf("\") + 1)
                 Assert.Equal(sName, File.ReadAllText(Path.Combine(sTarget, sName, "f.txt")))
             Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheFileLevelFolderCountFollowsAddRemoveAndLoad()
+        Using oForm As frmLoader = NewLoader()
+            AnswerDialogs(Sub() oForm.cmdFileLevel_AddFolder.PerformClick(), "Desktop")
+            Assert.Equal("1", oForm.lblFileLevel_FolderCount.Text)
+            oForm.cmdSave.PerformClick()
+            ShowTabOf(oForm.lstFileLevelSourceFolders)
+            oForm.lstFileLevelSourceFolders.Items(0).Selected = True
+            oForm.cmdFileLevel_RemoveFolder.PerformClick()
+            Assert.Equal("0", oForm.lblFileLevel_FolderCount.Text)
+            oForm.cmdLoad.PerformClick()
+            Assert.Equal("1", oForm.lblFileLevel_FolderCount.Text)
         End Using
     End Sub
 

@@ -51,7 +51,8 @@ Friend Module TestHelpers
 
     ''' <summary>
     ''' Runs the action and answers the modal dialogs it opens, in turn, as a user would: each
-    ''' answer is typed into the dialog's text boxes, then its OK or Yes button is pressed.
+    ''' answer is typed into the dialog's text boxes and picks the folder tree's top folder of that
+    ''' name, then its OK or Yes button is pressed.
     ''' </summary>
     Friend Sub AnswerDialogs(ByVal oAction As Action, ByVal ParamArray asAnswers() As String)
         Dim oAnswers As New Queue(Of String)(asAnswers)
@@ -69,6 +70,11 @@ Friend Module TestHelpers
                     Loop
                     For Each oText As TextBox In lstControls.OfType(Of TextBox)
                         oText.Text = sAnswer
+                    Next
+                    For Each oTree As TreeView In lstControls.OfType(Of TreeView)
+                        For Each oNode As TreeNode In oTree.Nodes
+                            If oNode.Text = sAnswer Then oTree.SelectedNode = oNode
+                        Next
                     Next
                     lstControls.OfType(Of Button).First(Function(b) {"OK", "Yes"}.Contains(b.Text.Replace("&", ""))).PerformClick()
                 End Sub

@@ -5,8 +5,8 @@ Partial Public Class frmLoader
         Dim bInternalMirror As Boolean = False
 
         Dim sMirrorSource As String = BackSlashMyPath(txtTargetLocation.Text) & "SET" & cboMirrorSet.Text
-        ' Both paths end in the mirror type when only the current job is mirrored, as the scan
-        ' below does.
+        ' Both paths end in DIFF only for a DIFF mirror of the current job, as the scan below does.
+        ' A FULL mirror copies the whole set folder.
         Dim sMirrorSource2 As String = MirrorSetFolder(txtTargetLocation.Text)
         Dim sMirrorTarget2 As String = MirrorSetFolder(txtMirror.Text)
 
@@ -61,10 +61,12 @@ Partial Public Class frmLoader
 
             'in case they only want to mirror specific folders.
             If optMirrorOnlyCurrentJob.Checked Then
-                ' The mirror type is appended to the scanned source and target paths, so the scan
-                ' covers the folders MirrorMe copies.
-                sMirrorSource = sMirrorSource & "\" & cboMirrorType.Text
-                sTargetMirrorName = sTargetMirrorName & "\" & cboMirrorType.Text
+                ' DIFF is appended to the scanned source and target paths only for a DIFF mirror
+                ' of the current job. A FULL mirror compares the whole set folders.
+                If cboMirrorType.Text = "DIFF" Then
+                    sMirrorSource = sMirrorSource & "\DIFF"
+                    sTargetMirrorName = sTargetMirrorName & "\DIFF"
+                End If
             End If
 
             'Get List of all Files to copy and all files on target.
@@ -448,9 +450,9 @@ Partial Public Class frmLoader
             sTarget = ""
             Dim bIncremental As Boolean = False
 
-            ' The mirror type's folder is inserted into target paths when the mirror is limited to
+            ' The DIFF folder is inserted into target paths only when a DIFF mirror is limited to
             ' the current job, matching the paths scanned in InternalMirror.
-            If optMirrorOnlyCurrentJob.Checked Then
+            If optMirrorOnlyCurrentJob.Checked And cboMirrorType.Text = "DIFF" Then
                 bIncremental = True
             End If
 
@@ -459,7 +461,7 @@ Partial Public Class frmLoader
                     ' Only rows whose action column reads exactly "Copy" are included. The match
                     ' is case-sensitive.
                     sSource = sSource & lstItem.SubItems(4).Text & "\" & lstItem.SubItems(0).Text & vbNullChar
-                    sTarget = sTarget & BackSlashMyPath(txtMirror.Text) & "SET" & cboMirrorSet.Text & IIf(bIncremental, "\" & cboMirrorType.Text, "") & lstItem.SubItems(5).Text & "\" & lstItem.SubItems(0).Text & vbNullChar
+                    sTarget = sTarget & BackSlashMyPath(txtMirror.Text) & "SET" & cboMirrorSet.Text & IIf(bIncremental, "\DIFF", "") & lstItem.SubItems(5).Text & "\" & lstItem.SubItems(0).Text & vbNullChar
                 End If
             Next
 

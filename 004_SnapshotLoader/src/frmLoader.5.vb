@@ -494,6 +494,7 @@ Partial Public Class frmLoader
                 oLi.Text = sPath
                 oLi.SubItems.Add("")
                 lstFileLevelSourceFolders.Items.Add(oLi)
+                SetFileLevelFolderCount()
             End If
         Catch ex As Exception
             WriteToErrorLog(Me, "cmdAddExclusion_Click", ex.Message, Erl)

@@ -35,6 +35,7 @@ Partial Public Class frmLoader
                 For Each selectedItem As ListViewItem In lstFileLevelSourceFolders.SelectedItems
                     selectedItem.Remove()
                 Next
+                SetFileLevelFolderCount()
             End If
         Catch ex As Exception
             Call WriteToErrorLog(msModuleName, mcProcName, ex.Message, Erl)

@@ -107,6 +107,7 @@ Partial Public Class frmLoader
             XMLToListView(lstFileLevelSourceFolders, ListFile("FileLevelFolders"))
             XMLToListView(lstSourceFiles, ListFile("WinSCPSourceFiles"))
             SetVmWareSourceListCount()
+            SetFileLevelFolderCount()
             LoadWebServiceSettings()
             txtWebService.Text = gsWebService
             bReturn = True
@@ -257,6 +258,10 @@ Partial Public Class frmLoader
 
     Private Sub SetVmWareSourceListCount()
         lblVmWareListCount.Text = CStr(lstSourceFiles.Items.Count)
+    End Sub
+
+    Private Sub SetFileLevelFolderCount()
+        lblFileLevel_FolderCount.Text = CStr(lstFileLevelSourceFolders.Items.Count)
     End Sub
 
     Private Function ConfirmDelete(ByVal sWhat As String) As Boolean

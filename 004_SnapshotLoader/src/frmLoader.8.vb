@@ -379,11 +379,11 @@ Partial Public Class frmLoader
     End Sub
 
     ''' <summary>
-    ''' The folder a mirror works on under a root: SET and the mirror set, and the mirror type's
-    ''' folder when only the current job is mirrored.
+    ''' The folder a mirror works on under a root: SET and the mirror set, and its DIFF folder
+    ''' when only the current job is mirrored and that job is a DIFF.
     ''' </summary>
     Private Function MirrorSetFolder(ByVal sRoot As String) As String
-        Return BackSlashMyPath(sRoot) & "SET" & cboMirrorSet.Text & IIf(optMirrorOnlyCurrentJob.Checked, "\" & cboMirrorType.Text, "")
+        Return BackSlashMyPath(sRoot) & "SET" & cboMirrorSet.Text & IIf(optMirrorOnlyCurrentJob.Checked And cboMirrorType.Text = "DIFF", "\DIFF", "")
     End Function
 
     Private Sub cmdMirrorScan_Click(sender As Object, e As EventArgs) Handles cmdMirrorScan.Click

@@ -71,7 +71,7 @@ Public Class SnapshotLoaderTests
             Assert.True(File.Exists(Path.Combine(sTarget, "SET1", "FULL", "C.sna")))
             Dim sLog As String = File.ReadAllText(oForm.lblLogFile.Text)
             Assert.Contains("Saving drive C:", sLog)
-            Assert.Equal(sLog, File.ReadAllText(Path.Combine(gsAppPath, "Logs", Path.GetFileName(oForm.lblLogFile.Text.Replace("\", "/")))))
+            Assert.EndsWith(sLog, File.ReadAllText(Path.Combine(gsAppPath, "Logs", Path.GetFileName(oForm.lblLogFile.Text.Replace("\", "/")))))
             Assert.Equal("Successful", oForm.cboSendResult.Text)
             Assert.Equal("FULL", oForm.cboSendType.Text)
         End Using

@@ -60,6 +60,23 @@ Public Class MirrorMeTests
     End Sub
 
     <Fact>
+    Public Sub WindowsCopyCopiesThroughTheShellAndReportsIt()
+        Dim sTarget As String = ""
+        Dim sSource As String = MakeSourceFolder(sTarget)
+        Directory.CreateDirectory(sTarget)
+        Assert.True(MirrorMe.WindowsCopy(Path.Combine(sSource, "a.txt"), sTarget))
+        Assert.Equal("a", File.ReadAllText(Path.Combine(sTarget, "a.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub TheXCopyCheckCountsTheFilesOfTheFolderAndOfEverySubfolder()
+        Dim sTarget As String = ""
+        Dim lFileCount As Long
+        Assert.Equal(2L, MirrorMe.DirectorySize(MakeSourceFolder(sTarget), lFileCount, 0))
+        Assert.Equal(2L, lFileCount)
+    End Sub
+
+    <Fact>
     Public Sub IniWritesReplaceKeysAndMissingKeysFallBackToTheirDefault()
         Dim sIni As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".ini")
         Assert.Equal("none", MirrorMe.ReadIni(sIni, "Settings", "txtSource", "none"))

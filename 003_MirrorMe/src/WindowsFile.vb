@@ -83,7 +83,7 @@ Module WindowsFile
             Dim SFO2 As New SHFILEOPSTRUCT
             SFO2.hwnd = MyForm.Handle.ToInt32
             SFO2.wFunc = FO_Func.FO_DELETE
-            SFO2.pFrom = source
+            SFO2.pFrom = source + vbNullChar + vbNullChar
             SFO2.fFlags = 785
             Dim ires As Integer = SHFileOperation(SFO2)
             DeleteMyFiles = True
@@ -237,7 +237,12 @@ Module WindowsFile
                 Dim diArr As DirectoryInfo() = diSourceDir.GetDirectories()
                 Dim di As DirectoryInfo
                 For Each di In diArr
-                    lSize = lSize + DirectorySize(di.FullName, lFileCount, lFolderCount, True)
+                    ' Each subfolder counts into its own counters, which are then added here.
+                    Dim lSubFileCount As Long = 0
+                    Dim lSubFolderCount As Long = 0
+                    lSize = lSize + DirectorySize(di.FullName, lSubFileCount, lSubFolderCount, True)
+                    lFileCount = lFileCount + lSubFileCount
+                    lFolderCount = lFolderCount + lSubFolderCount
                 Next    '   di
             End If
         Catch Exp As FileNotFoundException

@@ -63,11 +63,16 @@ Module modProgram
     Public Sub KillThisProcess(ByVal sName As String)
 
         Try
-            ' The upper bound is read once. Each pass re-queries and kills the first match, so the
-            ' kill count equals the count at the start. A failed Kill ends the loop.
-            For iAppCount As Integer = 0 To System.Diagnostics.Process.GetProcessesByName(sName).Length - 1
+            ' The matches are read once and each one is killed in turn, so a process still exiting
+            ' is not found again. A failed Kill is printed and the loop goes on to the next match.
+            Dim oProcesses() As System.Diagnostics.Process = System.Diagnostics.Process.GetProcessesByName(sName)
+            For iAppCount As Integer = 0 To oProcesses.Length - 1
 
-                System.Diagnostics.Process.GetProcessesByName(sName)(0).Kill()
+                Try
+                    oProcesses(iAppCount).Kill()
+                Catch ex As Exception
+                    Debug.Print(ex.Message)
+                End Try
 
             Next
 

@@ -1,17 +1,18 @@
 Module modWindowsCopy
 
     ''' <summary>
-    ''' Field order follows the shell's SHFILEOPSTRUCT.
+    ''' Field order and sizes follow the shell's SHFILEOPSTRUCT: the window and the name mappings
+    ''' are pointers, wFunc a UINT and fFlags a WORD.
     ''' </summary>
     <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Sequential, CharSet:=Runtime.InteropServices.CharSet.Unicode)>
     Public Structure SHFILEOPSTRUCT
-        Dim hWnd As Long
-        Dim wFunc As Long
+        Dim hWnd As IntPtr
+        Dim wFunc As Integer
         Dim pFrom As String
         Dim pTo As String
-        Dim fFlags As Integer
+        Dim fFlags As Short
         Dim fAborted As Boolean
-        Dim hNameMaps As Long
+        Dim hNameMaps As IntPtr
         Dim sProgress As String
     End Structure
 
@@ -57,8 +58,8 @@ Module modWindowsCopy
     Private msModuleName As String = "modWindowsCopy"
 
     ''' <summary>
-    ''' Copies through the Windows shell. Exceptions are logged through WriteToLog2 and never reach
-    ''' the caller.
+    ''' Copies through the Windows shell. True when the shell reports success and nothing was
+    ''' aborted. Exceptions are logged through WriteToLog2 and never reach the caller.
     ''' </summary>
     Public Function WindowsCopy(ByVal sSource As String, _
                                 ByVal sDestination As String) As Boolean
@@ -71,11 +72,12 @@ Module modWindowsCopy
             ' Makes frmMain the owner of any shell progress or error dialogs.
             copyfile.hWnd = frmMain.Handle.ToInt32
             copyfile.wFunc = CopyOperation_Enum.COPY_o
-            copyfile.pFrom = sSource
+            ' Each list ends with a double null, as the shell expects.
+            copyfile.pFrom = sSource + vbNullChar + vbNullChar
             ' fFlags stays 0, so the shell shows its usual progress and confirmation prompts.
-            copyfile.pTo = sDestination
+            copyfile.pTo = sDestination + vbNullChar + vbNullChar
 
-            SHFileOperation(copyfile)
+            bRetVal = SHFileOperation(copyfile) = 0 AndAlso Not copyfile.fAborted
 
         Catch ex As Exception
             Call WriteToLog2(msModuleName, "WindowsCopy", ex.Message, Erl)

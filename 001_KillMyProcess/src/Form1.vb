@@ -6,11 +6,15 @@ Public Class Form1
             Dim processes() As Process = Process.GetProcesses()
             Dim myProcess As Process
             For Each myProcess In processes
-                ' ProcessName omits ".exe" and this match is case-sensitive; one failed Kill
-                ' leaves the loop, so later matches keep running.
-                If myProcess.ProcessName = sName Then
-                    myProcess.Kill()
-                End If
+                ' ProcessName omits ".exe" and this match is case-sensitive; a process that
+                ' cannot be read or killed is printed and the loop goes on to the next one.
+                Try
+                    If myProcess.ProcessName = sName Then
+                        myProcess.Kill()
+                    End If
+                Catch ex As Exception
+                    Debug.Print(ex.Message)
+                End Try
             Next
         Catch ex As Exception
             Debug.Print(ex.Message)

@@ -71,8 +71,8 @@ Public Class frmMain
 
     ''' <summary>
     ''' Copies every source line to the target through the shell. It returns True once the worker
-    ''' thread finishes, whatever the shell reported. The shell's code is in RST, and it becomes the
-    ''' process exit code.
+    ''' thread finishes, whatever the shell reported. The shell's code, or Failed_e when the call
+    ''' itself throws, is in RST, and it becomes the process exit code.
     ''' </summary>
     Public Function WindowsCopyMyFile() As Boolean
         Dim b As Boolean = False
@@ -114,7 +114,9 @@ Public Class frmMain
             RST = CType(CInt(SHFileOperation(FLOP)), CopyExitCode_Enum)
         Catch ex As Exception
             Debug.Print(ex.Message)
-            txtResult.Text = txtResult.Text & ex.Message & vbCrLf
+            RST = CopyExitCode_Enum.Failed_e
+            ' The box belongs to the form's thread, which pumps messages until this thread ends.
+            Me.Invoke(New MethodInvoker(Sub() txtResult.Text = txtResult.Text & ex.Message & vbCrLf))
         End Try
     End Sub
     Public Function WriteToErrorLog(ByVal MyFormName As String, ByVal MyRoutine As String, ByVal LineNumber As Integer, ByVal sText As String) As Boolean
@@ -161,8 +163,8 @@ Public Class frmMain
             Dim iSlash As Integer = InStrRev(sFile, "\")
             ' InStrRev is 1-based, so the folder keeps its trailing backslash and the rest is the
             ' file name or pattern. For example, "C:\logs\*.txt" gives iSlash 8, folder "C:\logs\"
-            ' and pattern "*.txt".
-            Dim oInfo As New System.IO.DirectoryInfo(sFile.Substring(0, iSlash))
+            ' and pattern "*.txt". A name without a folder is looked up in the current folder.
+            Dim oInfo As New System.IO.DirectoryInfo(If(iSlash = 0, ".", sFile.Substring(0, iSlash)))
             Dim sFileName As String = sFile.Substring(iSlash)
             Dim colFiles As System.IO.FileInfo() = oInfo.GetFiles(sFileName)
             Dim oFile As System.IO.FileInfo

@@ -24,7 +24,7 @@ Public Class ReportTests
             Dim oRow As DataTable = RESTRead("SELECT ID, SiteName, BackupResult, ExpireDate FROM tblBackupLogs WHERE ID = " & CLng(sID))
             Assert.Equal(oForm.txtSiteName.Text, oRow.Rows(0)("SiteName"))
             Assert.Equal("2027/12/31", oRow.Rows(0)("ExpireDate"))
-            Assert.Equal(oForm.txtSiteName.Text & "^%^%Successful^%^%2027/12/31", DataTableToText(oRow))
+            Assert.Equal(sID & "^%^%" & oForm.txtSiteName.Text & "^%^%Successful^%^%2027/12/31", DataTableToText(oRow))
 
             oForm.txtSendLog.Text = "a log without the tool's start line"
             oForm.cboSendResult.Text = "Failed"
@@ -64,15 +64,16 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub CheckInAndTheProtocolTestReachTheService()
+    Public Sub CheckInReachesTheServiceAndTheProtocolProbeKeepsToHttps()
         Using oForm As frmLoader = NewLoader()
             ClickOn(oForm.cmdCheckIn)
             Wait(2)
             Assert.Equal("Checked in with 127.0.0.1:8081", oForm.lblStatus.Text)
-            oForm.chkForceProtocols.Checked = False
-            oForm.chkSecureConnection.Checked = True
-            ClickOn(oForm.cmdTestConnection)
-            Assert.False(gbWebServiceSecure)
+            ' Without the user's own protocol setting, the probe never falls back to plain HTTP.
+            gbWebServiceOverWriteSecurity = False
+            gbWebServiceSecure = True
+            ClickOn(oForm.cmdEstablishProtocol)
+            Assert.True(gbWebServiceSecure)
         End Using
     End Sub
 

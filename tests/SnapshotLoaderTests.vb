@@ -35,10 +35,12 @@ Public Class SnapshotLoaderTests
     <Fact>
     Public Sub TheStartReadsTheIniAndItsWebServiceSettings()
         modREST.gbWebServiceSecure = True
+        modREST.goSecurityProtocolType = Net.SecurityProtocolType.Tls
         Using oForm As frmLoader = NewLoader("txtSiteName=From The Ini", "chkSendToSQL=True")
             Assert.Equal("From The Ini", oForm.txtSiteName.Text)
             Assert.True(oForm.GroupBoxSQL.Enabled)
             Assert.False(modREST.gbWebServiceSecure)
+            Assert.Equal(Net.SecurityProtocolType.Tls12, modREST.goSecurityProtocolType)
             Assert.Equal("127.0.0.1:8081", oForm.txtWebService.Text)
             Assert.StartsWith("SnapshotLoader, v.", oForm.Text)
         End Using

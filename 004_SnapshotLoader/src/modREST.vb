@@ -34,6 +34,12 @@ Module modREST
 
     Private iCheck As Integer = 5
 
+    ''' <summary>
+    ''' A comma followed by an even number of unescaped quotes, so one that lies outside a quoted
+    ''' JSON string.
+    ''' </summary>
+    Private Const msJSONComma As String = ",(?=(?:(?:[^""\\]|\\.)*""(?:[^""\\]|\\.)*"")*(?:[^""\\]|\\.)*$)"
+
     Public Function RESTCheck2(ByVal oSecurityProtocolType As SecurityProtocolType, ByVal UseSecure As Boolean, ByVal AcceptAnyCert As Boolean) As Boolean
 
         Dim bReturn As Boolean = False
@@ -48,7 +54,7 @@ Module modREST
                 If UseSecure Then
                     System.Net.ServicePointManager.SecurityProtocol = oSecurityProtocolType
 
-                    '''fixes runtime errors on some systems by forcing the certificate to always be accepted'''
+                    '''the "accept any" callback still takes only a certificate that passes the standard check'''
                     If AcceptAnyCert Then
                         System.Net.ServicePointManager.Expect100Continue = True
                         System.Net.ServicePointManager.ServerCertificateValidationCallback = AddressOf ValidateRemoteCertificate
@@ -80,27 +86,29 @@ Module modREST
 
         Try
 
+            ' Every attempt below goes over HTTPS with TLS 1.2 or the system's own default, and the
+            ' certificate is checked in each (see ValidateRemoteCertificate).
             If gbWebServiceOverWriteSecurity Then
                 'do not rechecck security protocols if the user has decided to overwrite the setting
 
-            ElseIf RESTCheck2(SecurityProtocolType.Tls, UseSecure:=True, AcceptAnyCert:=False) Then
+            ElseIf RESTCheck2(SecurityProtocolType.Tls12, UseSecure:=True, AcceptAnyCert:=False) Then
                 gbWebServiceSecure = True
                 gbCertificateAcceptAny = False
-                goSecurityProtocolType = SecurityProtocolType.Tls
-            ElseIf RESTCheck2(SecurityProtocolType.Tls, UseSecure:=True, AcceptAnyCert:=True) Then
+                goSecurityProtocolType = SecurityProtocolType.Tls12
+            ElseIf RESTCheck2(SecurityProtocolType.Tls12, UseSecure:=True, AcceptAnyCert:=True) Then
                 gbWebServiceSecure = True
                 gbCertificateAcceptAny = True
-                goSecurityProtocolType = SecurityProtocolType.Tls
-            ElseIf RESTCheck2(SecurityProtocolType.Ssl3, UseSecure:=True, AcceptAnyCert:=False) Then
+                goSecurityProtocolType = SecurityProtocolType.Tls12
+            ElseIf RESTCheck2(SecurityProtocolType.SystemDefault, UseSecure:=True, AcceptAnyCert:=False) Then
                 gbWebServiceSecure = True
                 gbCertificateAcceptAny = False
-                goSecurityProtocolType = SecurityProtocolType.Ssl3
-            ElseIf RESTCheck2(SecurityProtocolType.Ssl3, UseSecure:=True, AcceptAnyCert:=True) Then
+                goSecurityProtocolType = SecurityProtocolType.SystemDefault
+            ElseIf RESTCheck2(SecurityProtocolType.SystemDefault, UseSecure:=True, AcceptAnyCert:=True) Then
                 gbWebServiceSecure = True
                 gbCertificateAcceptAny = True
-                goSecurityProtocolType = SecurityProtocolType.Ssl3
-            ElseIf RESTCheck2(SecurityProtocolType.SystemDefault, UseSecure:=False, AcceptAnyCert:=True) Then
-                gbWebServiceSecure = False
+                goSecurityProtocolType = SecurityProtocolType.SystemDefault
+            ElseIf RESTCheck2(SecurityProtocolType.SystemDefault, UseSecure:=True, AcceptAnyCert:=True) Then
+                gbWebServiceSecure = True
                 gbCertificateAcceptAny = True
                 goSecurityProtocolType = SecurityProtocolType.SystemDefault
 
@@ -130,7 +138,7 @@ Module modREST
                 For r = 0 To dt.Rows.Count - 1
                     'row iteration
                     sText = sText
-                    For c = 1 To dt.Columns.Count - 1
+                    For c = 0 To dt.Columns.Count - 1
                         'column iteration
                         sText = sText & dt.Rows(r)(c).ToString & "^%^%"
                     Next
@@ -189,6 +197,10 @@ Module modREST
     End Function
 
 
+    ''' <summary>
+    ''' The callback of the "accept any certificate" setting; it takes a certificate only where the
+    ''' standard check finds no error.
+    ''' </summary>
     Public Function ValidateRemoteCertificate(ByVal sender As Object,
                                               ByVal certificate As Object,
                                               ByVal chain As Object,
@@ -199,7 +211,7 @@ Module modREST
                                               Optional ByVal Object4 As Object = Nothing,
                                               Optional ByVal Object5 As Object = Nothing,
                                               Optional ByVal Object6 As Object = Nothing) As Boolean
-        Return True
+        Return sslPolicyErrors = Net.Security.SslPolicyErrors.None
     End Function
 
     Public Function RESTRead(ByVal sSQL As String) As DataTable
@@ -215,7 +227,7 @@ Module modREST
                 If gbWebServiceSecure Then
                     System.Net.ServicePointManager.SecurityProtocol = goSecurityProtocolType
 
-                    '''fixes runtime errors on some systems by forcing the certificate to always be accepted'''
+                    '''the "accept any" callback still takes only a certificate that passes the standard check'''
                     If gbCertificateAcceptAny Then
                         System.Net.ServicePointManager.Expect100Continue = True
                         System.Net.ServicePointManager.ServerCertificateValidationCallback = AddressOf ValidateRemoteCertificate
@@ -258,7 +270,7 @@ Module modREST
                 If gbWebServiceSecure Then
                     System.Net.ServicePointManager.SecurityProtocol = goSecurityProtocolType
 
-                    '''fixes runtime errors on some systems by forcing the certificate to always be accepted'''
+                    '''the "accept any" callback still takes only a certificate that passes the standard check'''
                     If gbCertificateAcceptAny Then
                         System.Net.ServicePointManager.Expect100Continue = True
                         System.Net.ServicePointManager.ServerCertificateValidationCallback = AddressOf ValidateRemoteCertificate
@@ -324,7 +336,7 @@ Module modREST
                 If gbWebServiceSecure Then
                     System.Net.ServicePointManager.SecurityProtocol = goSecurityProtocolType
 
-                    '''fixes runtime errors on some systems by forcing the certificate to always be accepted'''
+                    '''the "accept any" callback still takes only a certificate that passes the standard check'''
                     If gbCertificateAcceptAny Then
                         System.Net.ServicePointManager.Expect100Continue = True
                         System.Net.ServicePointManager.ServerCertificateValidationCallback = AddressOf ValidateRemoteCertificate
@@ -380,7 +392,7 @@ Module modREST
                 If gbWebServiceSecure Then
                     System.Net.ServicePointManager.SecurityProtocol = goSecurityProtocolType
 
-                    '''fixes runtime errors on some systems by forcing the certificate to always be accepted'''
+                    '''the "accept any" callback still takes only a certificate that passes the standard check'''
                     If gbCertificateAcceptAny Then
                         System.Net.ServicePointManager.Expect100Continue = True
                         System.Net.ServicePointManager.ServerCertificateValidationCallback = AddressOf ValidateRemoteCertificate
@@ -433,7 +445,7 @@ Module modREST
                 If UseSecure Then
                     System.Net.ServicePointManager.SecurityProtocol = oSecurityProtocolType
 
-                    '''fixes runtime errors on some systems by forcing the certificate to always be accepted'''
+                    '''the "accept any" callback still takes only a certificate that passes the standard check'''
                     If AcceptAnyCert Then
                         System.Net.ServicePointManager.Expect100Continue = True
                         System.Net.ServicePointManager.ServerCertificateValidationCallback = AddressOf ValidateRemoteCertificate
@@ -489,7 +501,7 @@ Module modREST
                 Case Method_enum.HEAD_e
                     sReturn = "HEAD"
                 Case Method_enum.OPTION_e
-                    sReturn = "OPTION"
+                    sReturn = "OPTIONS"
                 Case Method_enum.PATCH_e
                     sReturn = "PATCH"
                 Case Method_enum.POST_en
@@ -524,11 +536,14 @@ Module modREST
             Dim req = WebRequest.Create(uri)
             req.ContentType = contentType
             req.Method = MethodName(MyMethod)
-            req.ContentLength = jsonDataBytes.Length
+            ' GET and HEAD carry no body.
+            If MyMethod <> Method_enum.GET_en AndAlso MyMethod <> Method_enum.HEAD_e Then
+                req.ContentLength = jsonDataBytes.Length
 
-            Dim stream = req.GetRequestStream()
-            stream.Write(jsonDataBytes, 0, jsonDataBytes.Length)
-            stream.Close()
+                Dim stream = req.GetRequestStream()
+                stream.Write(jsonDataBytes, 0, jsonDataBytes.Length)
+                stream.Close()
+            End If
 
             Dim s As Stream = req.GetResponse.GetResponseStream()
             Dim reader As New StreamReader(s)
@@ -552,8 +567,6 @@ Module modREST
         Dim dt As New DataTable
 
         Try
-
-            sURL = "http://sugarcrm.example/rest/info.php?uid=1"
 
             Dim concrete As String = sURL
 
@@ -590,9 +603,9 @@ Module modREST
 
         Dim sTempColumns As New List(Of String)
 
-        ' Extract column names
+        ' Extract column names; a comma inside a quoted value does not split it
         For Each sJSONObject In JSONStringArray
-            Dim Cols() As String = sJSONObject.Replace("{", "").Replace("}", "").Split(New Char() {Chr(44)}, StringSplitOptions.RemoveEmptyEntries)
+            Dim Cols() As String = RegularExpressions.Regex.Split(sJSONObject.Replace("{", "").Replace("}", ""), msJSONComma).Where(Function(s) s <> "").ToArray
             For Each column In Cols
                 Try
                     Dim sPosition As Integer = column.IndexOf(":")
@@ -616,16 +629,18 @@ Module modREST
 
         ' Parse each JSON object and populate DataRow
         For Each sJSONObject In JSONStringArray
-            Dim vals() As String = sJSONObject.Replace("{", "").Replace("}", "").Split(New Char() {Chr(44)}, StringSplitOptions.RemoveEmptyEntries)
+            Dim vals() As String = RegularExpressions.Regex.Split(sJSONObject.Replace("{", "").Replace("}", ""), msJSONComma).Where(Function(s) s <> "").ToArray
             Dim dr As DataRow = dt.NewRow()
             For Each val As String In vals
                 Try
                     Dim sPosition As Integer = val.IndexOf(":")
                     Dim ColumnName As String = val.Substring(0, sPosition - 1).Replace("\" & Chr(34), Chr(34)).Replace(Chr(34), "")
                     Dim ColumnValue As String = val.Substring(sPosition + 1).Replace("\" & Chr(34), Chr(34)).Replace(Chr(34), "").Replace("\" & Chr(47), Chr(47))
+                    ' A name that the first object did not hold gets its column here.
+                    If Not dt.Columns.Contains(ColumnName) Then dt.Columns.Add(ColumnName)
                     dr(ColumnName) = ColumnValue
                 Catch ex As Exception
-
+                    WriteToErrorLog(msModuleName, "ConvertJSONToDataTable", ex.Message & ", " & val, Erl)
                 End Try
             Next
             If vals.Length > 0 Then dt.Rows.Add(dr)
@@ -647,7 +662,7 @@ Module modREST
             If gbWebServiceOverWriteSecurity Then
                 gbWebServiceSecure = modINI.ReadIni(modINI.msIniFileName, "Settings", "gbWebServiceSecure", CStr(True))
                 gbCertificateAcceptAny = modINI.ReadIni(modINI.msIniFileName, "Settings", "gbCertificateAcceptAny", CStr(False))
-                goSecurityProtocolType = modINI.ReadIni(modINI.msIniFileName, "Settings", "goSecurityProtocolType", CStr(192))
+                goSecurityProtocolType = modINI.ReadIni(modINI.msIniFileName, "Settings", "goSecurityProtocolType", CStr(SecurityProtocolType.Tls12))
             End If
 
             bReturn = True

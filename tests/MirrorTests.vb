@@ -54,6 +54,18 @@ Public Class MirrorTests
     End Sub
 
     <Fact>
+    Public Sub AMirrorOfASetThatIsNotThereFailsAndLeavesTheMirrorAlone()
+        Dim sSet As String = "", sMirror As String = ""
+        Using oForm As frmLoader = NewMirrorLoader(sSet, sMirror)
+            Directory.CreateDirectory(Path.Combine(sMirror, "SET1", "FULL"))
+            File.WriteAllText(Path.Combine(sMirror, "SET1", "FULL", "a.img"), "a")
+            ClickOn(oForm.cmdCopyMirrorNow)
+            Assert.Equal("Mirror Failed", oForm.lblStatus.Text)
+        End Using
+        Assert.True(File.Exists(Path.Combine(sMirror, "SET1", "FULL", "a.img")))
+    End Sub
+
+    <Fact>
     Public Sub ScanThenAnalyzeMarkANewFileToCopyAndAStaleOneToDelete()
         Dim sSet As String = "", sMirror As String = ""
         Using oForm As frmLoader = NewMirrorLoader(sSet, sMirror, "new.img")

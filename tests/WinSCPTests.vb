@@ -48,7 +48,7 @@ Public Class WinSCPTests
             ClickOn(oForm.cmdWinSCPDownloadFilesNow)
             Assert.Equal(Color.LightGreen, oForm.lstSourceFiles.Items(0).BackColor)
             Assert.Equal(Color.LightGreen, oForm.lstSourceFiles.Items(1).BackColor)
-            Assert.Equal(SystemColors.Window, oForm.lstSourceFiles.Items(2).BackColor)
+            Assert.Equal(Color.LightPink, oForm.lstSourceFiles.Items(2).BackColor)
             Assert.Contains("Transfer of the VM Config Files Failed.", oForm.txtSendLog.Text)
         End Using
         Assert.Equal("config", File.ReadAllText(Path.Combine(sLocal, "vm.vmx")))

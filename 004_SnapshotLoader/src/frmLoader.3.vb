@@ -127,7 +127,7 @@ Partial Public Class frmLoader
                 Else
                     bOkayToContinueInternal = True
                     WriteToProgramLog("NOT Verifying that there is enough space to execute the mirror, just running")
-                    AddEntryToSnapShotLog(Format(Now, "yyyy-MM-dd HH:mm:ss") & " NOT Verifying that there is enough space to execute the mirror, just running " & vbCrLf, 13)
+                    If bWriteToLog Then AddEntryToSnapShotLog(Format(Now, "yyyy-MM-dd HH:mm:ss") & " NOT Verifying that there is enough space to execute the mirror, just running " & vbCrLf, 13)
                 End If
             End If
 
@@ -198,6 +198,8 @@ Partial Public Class frmLoader
                         SaveSetting("SnapshotLoader", "Copy", "Source", sFilesToCopySource.Replace(vbNullChar, vbCrLf))
                         SaveSetting("SnapshotLoader", "Copy", "Target", sFilesToCopyTarget.Replace(vbNullChar, vbCrLf))
 
+                        ' No copy has run yet; an exit code of -1 falls to Case Else below.
+                        iResult = -1
                         If MakeTargetFolders() Then
                             'May (only) be in the FULL folder, but the Log folder is there.
                             SendLogToMySQL(False, True)
@@ -208,8 +210,7 @@ Partial Public Class frmLoader
 
                             ' DoEvents keeps the form responsive while the copy runs, and form
                             ' events can fire during this loop. When MakeTargetFolders returns
-                            ' False, no thread starts, and the Select below reads whatever iResult
-                            ' held before.
+                            ' False, no thread starts, and the Select below reads the -1 set above.
                             Do Until moMirrorThread.IsAlive = False
                                 My.Application.DoEvents()
                             Loop
@@ -280,7 +281,7 @@ Partial Public Class frmLoader
         Try
 
 
-            ' An exception here is logged, and iResult keeps its earlier value.
+            ' An exception here is logged, and iResult keeps the -1 that InternalMirror set.
             iResult = WindowsFile.RunMyProcess(gsAppPath & "\MirrorMe.exe", "AUTO", True, False, "", iTimeOut)
 
         Catch ex As Exception

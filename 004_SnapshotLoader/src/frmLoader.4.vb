@@ -225,6 +225,8 @@ Partial Public Class frmLoader
 
             End If
 
+            ' Set before the scan; a missing source or a failed walk or file clears it.
+            ReturnValue = True
             Dim diSource As New DirectoryInfo(sSource)
             If diSource.Exists Then
                 If FolderToList(diSource, lstSource, sSource) Then
@@ -249,16 +251,22 @@ Partial Public Class frmLoader
 
 
                             Next
+                        Else
+                            ReturnValue = False
                         End If
                     End If
                     diTarget = Nothing
+                Else
+                    ReturnValue = False
                 End If
+            Else
+                ReturnValue = False
             End If
 
-            ReturnValue = True
             diSource = Nothing
 
         Catch ex As Exception
+            ReturnValue = False
             WriteToErrorLog(msModuleName, "ReadMyVersion", ex.Message, Erl)
         End Try
         Return ReturnValue

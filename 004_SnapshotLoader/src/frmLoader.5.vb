@@ -15,9 +15,9 @@ Partial Public Class frmLoader
             Else
                 SetStatus("Downloading WinSCP...")
                 AddEntryToSnapShotLog(Format(Now, "yyyy-MM-dd HH:mm:ss") & "Downloading WinSCP..." & vbNewLine, 0)
-                DownloadMyFile("http://downloads.example/zips/Snapshot/WinSCP/WinSCP.exe", My.Application.Info.DirectoryPath & "\WinSCP.exe")
-                DownloadMyFile("http://downloads.example/zips/Snapshot/WinSCP/WinSCPnet.dll", My.Application.Info.DirectoryPath & "\WinSCPnet.dll")
-                DownloadMyFile("http://downloads.example/zips/Snapshot/WinSCP/WinSCP.com", My.Application.Info.DirectoryPath & "\WinSCP.com")
+                DownloadMyFile("https://downloads.example/zips/Snapshot/WinSCP/WinSCP.exe", My.Application.Info.DirectoryPath & "\WinSCP.exe")
+                DownloadMyFile("https://downloads.example/zips/Snapshot/WinSCP/WinSCPnet.dll", My.Application.Info.DirectoryPath & "\WinSCPnet.dll")
+                DownloadMyFile("https://downloads.example/zips/Snapshot/WinSCP/WinSCP.com", My.Application.Info.DirectoryPath & "\WinSCP.com")
                 SetStatus("Download Complete")
                 AddEntryToSnapShotLog(Format(Now, "yyyy-MM-dd HH:mm:ss") & "Download Complete" & vbNewLine, 0)
             End If
@@ -89,7 +89,7 @@ Partial Public Class frmLoader
                         SetStatus("Downloaded: " & sThisFile)
                     Else
                         iCount += 1
-                        oLI.BackColor = SystemColors.Window
+                        oLI.BackColor = Color.LightPink
                         SetStatus("Failed to Download: " & sThisFile)
                     End If
                 End If
@@ -104,11 +104,11 @@ Partial Public Class frmLoader
             Else
                 AddEntryToSnapShotLog(Format(Now, "yyyy-MM-dd HH:mm:ss") & " Transfer of the VM Config Files Succeeded." & vbNewLine, 0)
             End If
+            SetStatus("Copy of the VM Files Completed.")
 
         Catch ex As Exception
             WriteToErrorLog(msModuleName, sSession, ex.Message, Erl)
         Finally
-            SetStatus("Copy of the VM Files Completed.")
             Cursor = Cursors.Default
         End Try
     End Sub
@@ -300,7 +300,9 @@ Partial Public Class frmLoader
             If iStart > 0 Then
                 oRet = "NULL"
                 If iMid > Len(sMidSnap) Then
-                    sDate = Mid(txtSendLog.Text, iMid, InStr(iMid, txtSendLog.Text, ControlChars.Cr, CompareMethod.Text) - iMid)
+                    ' The date runs to the end of its line, or of the log where it is the last line.
+                    Dim iEnd = InStr(iMid, txtSendLog.Text, ControlChars.Cr, CompareMethod.Text)
+                    sDate = If(iEnd > 0, Mid(txtSendLog.Text, iMid, iEnd - iMid), Mid(txtSendLog.Text, iMid))
                     Dim dd = CDate(FormatDateTime(CDate(sDate), DateFormat.ShortDate))
 
                     Dim sYear = Format(dd, "yyyy")
@@ -325,7 +327,7 @@ Partial Public Class frmLoader
                 Call UpdateEXEOnly()
             End If
         Catch ex As Exception
-
+            WriteToErrorLog(msModuleName, "cmdCheckSnapshotEXE_MouseDown", ex.Message, Erl)
         End Try
     End Sub
 
@@ -550,7 +552,7 @@ Partial Public Class frmLoader
 
     Private Function FileLevelCopyWorked(Optional ByRef iGoodCount As Integer = 0,
                                          Optional ByRef iBadCount As Integer = 0,
-                                         Optional sLog As String = "") As Boolean
+                                         Optional ByRef sLog As String = "") As Boolean
         Dim bReturn As Boolean = False
         Try
             For Each oLI As ListViewItem In lstFileLevelSourceFolders.Items

@@ -11,6 +11,7 @@ Public Class frmViewer
             txtText.SelectionStart = 0
             ' Modeless show; returns without waiting for the window to close.
             Me.Show()
+            LoadTheForm = True
 
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "LoadTheForm", ex.Message, Erl)

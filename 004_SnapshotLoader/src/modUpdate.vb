@@ -57,6 +57,8 @@ Module modUpdate
 
         Finally
             MyForm.Cursor = Cursors.Default
+            ' Only the download path disposes the client before this point.
+            If MyWebClient IsNot Nothing Then MyWebClient.Dispose()
 
         End Try
 
@@ -176,11 +178,10 @@ Module modUpdate
             Else
                 If MsgBox("Cannot find " & sEXEDisplayName & ", do you want to download and install it?", vbYesNo) = vbYes Then
 
-                    Dim MyWebClient As WebClient = New WebClient()
-                    DeleteUpdateFile()
-                    MyWebClient.DownloadFile(sEXEDownload, sEXEInstallLocation)
-                    MyWebClient.Dispose()
-                    MyWebClient = Nothing
+                    Using MyWebClient As WebClient = New WebClient()
+                        IO.File.Delete(sEXEInstallLocation)
+                        MyWebClient.DownloadFile(sEXEDownload, sEXEInstallLocation)
+                    End Using
                     Wait(1)
                     If IO.File.Exists(sEXEInstallLocation) Then
                         Process.Start(sEXEInstallLocation)

@@ -78,8 +78,6 @@ Public Class frmMain
         Dim b As Boolean = False
         Try
             FLOP = New SHFILEOPSTRUCT()
-            FLOP = New SHFILEOPSTRUCT()
-            FLOP = New SHFILEOPSTRUCT()
             FLOP.hwnd = Me.Handle
             FLOP.wFunc = CType(CInt(FO_Func.FO_COPY), IntPtr)
             ' The two bits are distinct, so adding them equals Or: &H200 + &H10 = &H210 (528),
@@ -172,8 +170,7 @@ Public Class frmMain
             ' GetFiles returns them.
             For Each oFile In colFiles
                 Using sr As New System.IO.StreamReader(oFile.FullName)
-                    Dim sRead As String = sr.ReadToEnd()
-                    s &= sRead
+                    s &= sr.ReadToEnd()
                 End Using
             Next
         Catch ex As Exception

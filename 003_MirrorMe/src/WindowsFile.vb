@@ -81,7 +81,7 @@ Module WindowsFile
         DeleteMyFiles = False
         Try
             Dim SFO2 As New SHFILEOPSTRUCT
-            SFO2.hwnd = MyForm.Handle.ToInt32
+            SFO2.hwnd = MyForm.Handle
             SFO2.wFunc = FO_Func.FO_DELETE
             SFO2.pFrom = source + vbNullChar + vbNullChar
             SFO2.fFlags = 785
@@ -107,7 +107,7 @@ Module WindowsFile
         CopyMyFile2 = False
         Try
             Dim SFO2 As New SHFILEOPSTRUCT
-            SFO2.hwnd = MyForm.Handle.ToInt32
+            SFO2.hwnd = MyForm.Handle
             SFO2.wFunc = FO_Func.FO_COPY
             SFO2.pFrom = source + vbNullChar + vbNullChar
             SFO2.pTo = destination + vbNullChar + vbNullChar
@@ -141,23 +141,21 @@ Module WindowsFile
         CopyMyFile = False
         Try
 
-            lSFO.hwnd = MyForm.Handle.ToInt32
+            lSFO.hwnd = MyForm.Handle
             lSFO.wFunc = FO_Func.FO_COPY
             ' SHFileOperation takes lists of paths, each ended by a null, with an extra null
             ' closing the list, so the single path gets two trailing nulls.
             lSFO.pFrom = source + vbNullChar + vbNullChar
             lSFO.pTo = destination + vbNullChar + vbNullChar
 
-            ' 64 is FOF_ALLOWUNDO and 16 is FOF_NOCONFIRMATION from FO_Func. When both options are
-            ' False, no branch matches and fFlags stays 0.
+            ' When both options are False, no branch matches and fFlags stays 0.
             If AllowUndo And NoConfirm Then
-                lSFO.fFlags = 80
+                lSFO.fFlags = FO_Func.FOF_ALLOWUNDO Or FO_Func.FOF_NOCONFIRMATION
             ElseIf AllowUndo And Not NoConfirm Then
-                lSFO.fFlags = 64
+                lSFO.fFlags = FO_Func.FOF_ALLOWUNDO
             ElseIf Not AllowUndo And NoConfirm Then
-                lSFO.fFlags = 16
+                lSFO.fFlags = FO_Func.FOF_NOCONFIRMATION
             End If
-            '80 is effectively (64+16)
 
             ires = SHFileOperation(lSFO)
             CopyMyFile = True
@@ -398,7 +396,7 @@ Module WindowsFile
         Try
             Dim sResult As String = ""
             sResult = sPath.ToString.Replace("""", "")
-            If sResult.ToString.Contains(" ") Then
+            If sResult.Contains(" ") Then
                 sResult = """" & sResult & """"
             End If
             DoubleQuoteMyPath = sResult

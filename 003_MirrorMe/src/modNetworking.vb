@@ -129,7 +129,7 @@ Module modNetworking
 
         Dim lMapResult As Long
         lMapResult = WNetCancelConnection2(DriveLetter, 0, True)
-        Return IIf(lMapResult = 0, True, False)
+        Return lMapResult = 0
 
     End Function
 

@@ -198,7 +198,6 @@ Module modProgram
             If sPassword = "" Then
                 sRetVal = sPassword
             Else
-                oCrypt = New modCrypt(sEncryptionKey)
                 sRetVal = oCrypt.DecryptData(sPassword)
             End If
         Catch ex As Exception

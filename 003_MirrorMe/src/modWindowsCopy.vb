@@ -70,7 +70,7 @@ Module modWindowsCopy
             Dim copyfile As SHFILEOPSTRUCT
 
             ' Makes frmMain the owner of any shell progress or error dialogs.
-            copyfile.hWnd = frmMain.Handle.ToInt32
+            copyfile.hWnd = frmMain.Handle
             copyfile.wFunc = CopyOperation_Enum.COPY_o
             ' Each list ends with a double null, as the shell expects.
             copyfile.pFrom = sSource + vbNullChar + vbNullChar

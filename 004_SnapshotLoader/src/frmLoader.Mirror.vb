@@ -377,10 +377,10 @@ Partial Public Class frmLoader
                 ' the mirror runs, so its copy is expected to differ. Any other source item not
                 ' marked Skip fails the check.
                 For Each lstItem As ListViewItem In lstSource.Items
-                    If lstItem.SubItems(0).Text.ToUpper = sCurrentFileNameBeingMirrored Then
+                    If lstItem.SubItems(ListColumns_enum.FileName).Text.ToUpper = sCurrentFileNameBeingMirrored Then
                         'OK
                     Else
-                        If lstItem.SubItems(6).Text = "Skip" Then
+                        If lstItem.SubItems(ListColumns_enum.Action).Text = "Skip" Then
                             'ok
                         Else
                             Exit Function
@@ -391,10 +391,10 @@ Partial Public Class frmLoader
                 ' After the rescan, any target item not marked Keep means the target still differs
                 ' from the source.
                 For Each lstItem As ListViewItem In lstTarget.Items
-                    If lstItem.SubItems(0).Text.ToUpper = sCurrentFileNameBeingMirrored Then
+                    If lstItem.SubItems(ListColumns_enum.FileName).Text.ToUpper = sCurrentFileNameBeingMirrored Then
                         'OK
                     Else
-                        If lstItem.SubItems(6).Text = "Keep" Then
+                        If lstItem.SubItems(ListColumns_enum.Action).Text = "Keep" Then
                             'ok
                         Else
                             Exit Function
@@ -422,12 +422,12 @@ Partial Public Class frmLoader
             For Each lstItem As ListViewItem In MyList.Items
                 Select Case WhatToCalculate
                     Case Function_e.ToBeCopied_e
-                        If lstItem.SubItems(6).Text = "Copy" Then
-                            lTotalFileSize += MakeZeroIfNull(lstItem.SubItems(1).Text, 0)
+                        If lstItem.SubItems(ListColumns_enum.Action).Text = "Copy" Then
+                            lTotalFileSize += MakeZeroIfNull(lstItem.SubItems(ListColumns_enum.FileSize).Text, 0)
                         End If
                     Case Function_e.ToBeDeleted_e
-                        If lstItem.SubItems(6).Text = "Delete" Then
-                            lTotalFileSize += MakeZeroIfNull(lstItem.SubItems(1).Text, 0)
+                        If lstItem.SubItems(ListColumns_enum.Action).Text = "Delete" Then
+                            lTotalFileSize += MakeZeroIfNull(lstItem.SubItems(ListColumns_enum.FileSize).Text, 0)
                         End If
                 End Select
             Next
@@ -458,11 +458,11 @@ Partial Public Class frmLoader
             End If
 
             For Each lstItem As ListViewItem In lstSource.Items
-                If lstItem.SubItems(6).Text = "Copy" Then
+                If lstItem.SubItems(ListColumns_enum.Action).Text = "Copy" Then
                     ' Only rows whose action column reads exactly "Copy" are included. The match
                     ' is case-sensitive.
-                    sSource = sSource & lstItem.SubItems(4).Text & "\" & lstItem.SubItems(0).Text & vbNullChar
-                    sTarget = sTarget & BackSlashMyPath(txtMirror.Text) & "SET" & cboMirrorSet.Text & IIf(bIncremental, "\DIFF", "") & lstItem.SubItems(5).Text & "\" & lstItem.SubItems(0).Text & vbNullChar
+                    sSource = sSource & lstItem.SubItems(ListColumns_enum.FullPath).Text & "\" & lstItem.SubItems(ListColumns_enum.FileName).Text & vbNullChar
+                    sTarget = sTarget & BackSlashMyPath(txtMirror.Text) & "SET" & cboMirrorSet.Text & IIf(bIncremental, "\DIFF", "") & lstItem.SubItems(ListColumns_enum.RelativePath).Text & "\" & lstItem.SubItems(ListColumns_enum.FileName).Text & vbNullChar
                 End If
             Next
 
@@ -482,10 +482,10 @@ Partial Public Class frmLoader
             sSource = ""
 
             For Each lstItem As ListViewItem In lstTarget.Items
-                If lstItem.SubItems(6).Text = "Delete" Then
+                If lstItem.SubItems(ListColumns_enum.Action).Text = "Delete" Then
                     ' Uses the same null-terminated format as the copy lists, with each path built
                     ' from column 4 and the file name.
-                    sTemp = sTemp & lstItem.SubItems(4).Text & "\" & lstItem.SubItems(0).Text & vbNullChar
+                    sTemp = sTemp & lstItem.SubItems(ListColumns_enum.FullPath).Text & "\" & lstItem.SubItems(ListColumns_enum.FileName).Text & vbNullChar
                 End If
             Next
 
@@ -520,8 +520,8 @@ Partial Public Class frmLoader
 
             If MyList.Items.Count > 0 Then
                 For Each lstItem As ListViewItem In MyList.Items
-                    If lstItem.SubItems(6).Text = sStringToLookFor Then
-                        dTemp += MakeZeroIfNull(lstItem.SubItems(1).Text, 0)
+                    If lstItem.SubItems(ListColumns_enum.Action).Text = sStringToLookFor Then
+                        dTemp += MakeZeroIfNull(lstItem.SubItems(ListColumns_enum.FileSize).Text, 0)
                     End If
                 Next
 

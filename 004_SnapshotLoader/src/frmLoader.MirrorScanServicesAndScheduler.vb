@@ -150,19 +150,19 @@ Partial Public Class frmLoader
 
             For Each itemTarget As ListViewItem In lstTarget.Items
                 If MyItemIsTheSameInTheOtherList(itemTarget, lstSource) Then
-                    itemTarget.SubItems(6).Text = "Keep"
+                    itemTarget.SubItems(ListColumns_enum.Action).Text = "Keep"
                 Else
-                    itemTarget.SubItems(6).Text = "Delete"
+                    itemTarget.SubItems(ListColumns_enum.Action).Text = "Delete"
                 End If
-                itemTarget.SubItems(7).Text = "Yes"
+                itemTarget.SubItems(ListColumns_enum.Updated).Text = "Yes"
             Next
             For Each itemSource As ListViewItem In lstSource.Items
                 If MyItemIsTheSameInTheOtherList(itemSource, lstTarget) Then
-                    itemSource.SubItems(6).Text = "Skip"
+                    itemSource.SubItems(ListColumns_enum.Action).Text = "Skip"
                 Else
-                    itemSource.SubItems(6).Text = "Copy"
+                    itemSource.SubItems(ListColumns_enum.Action).Text = "Copy"
                 End If
-                itemSource.SubItems(7).Text = "Yes"
+                itemSource.SubItems(ListColumns_enum.Updated).Text = "Yes"
             Next
 
             ReturnValue = True
@@ -183,13 +183,13 @@ Partial Public Class frmLoader
         Try
             For Each itemTheOtherList As ListViewItem In TheOtherList.Items
                 'Compares file name
-                If MyListItem.SubItems(0).Text.ToUpper = itemTheOtherList.SubItems(0).Text.ToUpper Then
+                If MyListItem.SubItems(ListColumns_enum.FileName).Text.ToUpper = itemTheOtherList.SubItems(ListColumns_enum.FileName).Text.ToUpper Then
                     'Compares if file is longer or shorted 
-                    If MyListItem.SubItems(1).Text.ToUpper = itemTheOtherList.SubItems(1).Text.ToUpper Then
+                    If MyListItem.SubItems(ListColumns_enum.FileSize).Text.ToUpper = itemTheOtherList.SubItems(ListColumns_enum.FileSize).Text.ToUpper Then
                         'Compares file dates
-                        If MyListItem.SubItems(3).Text.ToUpper = itemTheOtherList.SubItems(3).Text.ToUpper Then
+                        If MyListItem.SubItems(ListColumns_enum.ModificationDate).Text.ToUpper = itemTheOtherList.SubItems(ListColumns_enum.ModificationDate).Text.ToUpper Then
                             'comares subfolder path
-                            If MyListItem.SubItems(5).Text.ToUpper = itemTheOtherList.SubItems(5).Text.ToUpper Then
+                            If MyListItem.SubItems(ListColumns_enum.RelativePath).Text.ToUpper = itemTheOtherList.SubItems(ListColumns_enum.RelativePath).Text.ToUpper Then
                                 ReturnValue = True
                                 Exit For
                             End If
@@ -545,9 +545,9 @@ Partial Public Class frmLoader
                 For Each MyItem As ListViewItem In lstSchedules.Items
 114:
 115:
-                    sTestDate = MyItem.SubItems(8).Text
+                    sTestDate = MyItem.SubItems(ListCol_e.NextRun_e).Text
 116:
-                    sTestDate = MyItem.SubItems(8).Text
+                    sTestDate = MyItem.SubItems(ListCol_e.NextRun_e).Text
 117:
                     ' Fields are read from fixed positions: year 0-3, month 5-6, day 8-9, hour
                     ' 11-12, minute 14-15, with seconds taken as zero. Text that does not fit
@@ -560,15 +560,15 @@ Partial Public Class frmLoader
 121:
                     If dTS < Now Then
 122:
-                        If MyItem.SubItems(10).Text = "Running" Then
+                        If MyItem.SubItems(ListCol_e.Status_e).Text = "Running" Then
                             'Check and see if we need to kill a job if its taking longer than the allowed backup hours
                             Try
-                                Dim sLastRun As Date = MyItem.SubItems(9).Text
+                                Dim sLastRun As Date = MyItem.SubItems(ListCol_e.LastRun_e).Text
                                 ' Jobs running longer than the allowed hours are killed by stored
                                 ' process ID. For example, 4 hours allows 240 minutes. Parse
                                 ' errors here are swallowed so the loop continues.
                                 If DateDiff(DateInterval.Minute, sLastRun, Now) > (CInt(txtHoursForBackup.Text) * 60) Then
-                                    KillProcessByID(CInt(MyItem.SubItems(11).Text))
+                                    KillProcessByID(CInt(MyItem.SubItems(ListCol_e.pID_e).Text))
                                     ResetMyScheduleLI(MyItem)
                                 End If
                             Catch ex As Exception
@@ -598,7 +598,7 @@ Partial Public Class frmLoader
 141:
                                 Dim sNextDate As String = NextRunOf(MyItem)
 142:
-                                MyItem.SubItems(8).Text = sNextDate
+                                MyItem.SubItems(ListCol_e.NextRun_e).Text = sNextDate
 
                                 ResetMyScheduleLI(MyItem)
 143:
@@ -639,9 +639,9 @@ Partial Public Class frmLoader
 127:
             TimerSchedule.Enabled = False
 128:
-            cboBackupSet.Text = li.SubItems(2).Text
+            cboBackupSet.Text = li.SubItems(ListCol_e.Set_e).Text
 129:
-            cboBackupType.Text = li.SubItems(3).Text
+            cboBackupType.Text = li.SubItems(ListCol_e.Type_e).Text
             'Set Folder and confirm it works
 
             txtTargetLocation.Text = li.SubItems(13).Text
@@ -649,9 +649,9 @@ Partial Public Class frmLoader
 130:
             ' The "Running" state and start time are saved before the backup starts. This gives
             ' the overdue check in TimerSchedule_Tick a start time and a state to compare against.
-            li.SubItems(10).Text = "Running"
+            li.SubItems(ListCol_e.Status_e).Text = "Running"
 131:
-            li.SubItems(9).Text = Format(Now, "yyyy-MM-dd HH:mm:ss")
+            li.SubItems(ListCol_e.LastRun_e).Text = Format(Now, "yyyy-MM-dd HH:mm:ss")
 133:
             SaveSchedules(lstSchedules)
 134:
@@ -662,9 +662,9 @@ Partial Public Class frmLoader
             ' The next run is computed after StartBackupProcedure returns, not at the original due
             ' time.
             Dim sNextDate As String = NextRunOf(li)
-            li.SubItems(8).Text = sNextDate
+            li.SubItems(ListCol_e.NextRun_e).Text = sNextDate
 137:
-            li.SubItems(12).Text = lblLogFile.Text
+            li.SubItems(ListCol_e.BackupLog).Text = lblLogFile.Text
             ReturnValue = True
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "ExecuteBackupFromListItem", ex.Message, Erl)

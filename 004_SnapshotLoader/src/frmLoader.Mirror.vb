@@ -236,8 +236,6 @@ Partial Public Class frmLoader
                                 WriteToProgramLog("Failed to copy the files")
                                 If bWriteToLog Then AddEntryToSnapShotLog(Format(Now, "yyyy-MM-dd HH:mm:ss") & " Failed to copy the files " & vbCrLf, 21)
                         End Select
-
-                        Dim sWindowsCopyError As String = ""
                     End If
                 End If
             End If
@@ -503,7 +501,7 @@ Partial Public Class frmLoader
     ''' Sums column 1 for rows whose action column matches. An empty list returns 0.
     ''' </summary>
     Private Function SpaceUsedByList(ByVal MyList As ListView, ByVal WhatFunction As Function_e) As Double
-        Dim dSpaceTobeDeleted As Double = 0
+        Dim dSpaceUsed As Double = 0
 
         Try
             Dim dTemp As Double = 0
@@ -525,14 +523,14 @@ Partial Public Class frmLoader
                     End If
                 Next
 
-                dSpaceTobeDeleted = dTemp
+                dSpaceUsed = dTemp
             End If
 
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "SpaceToBeDeleted", ex.Message, Erl)
         End Try
 
-        Return dSpaceTobeDeleted
+        Return dSpaceUsed
     End Function
 
 

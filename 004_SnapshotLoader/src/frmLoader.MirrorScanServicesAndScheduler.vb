@@ -497,7 +497,7 @@ Partial Public Class frmLoader
     Private Sub TimerSchedule_Tick(sender As Object, e As EventArgs) Handles TimerSchedule.Tick
         Dim bWasChanged As Boolean
         Dim sTestDate As String
-        Dim iFifteenSeconds As Integer
+        Dim iSecond As Integer
         Try
             bWasChanged = False
 10:
@@ -508,9 +508,9 @@ Partial Public Class frmLoader
 30:
                 ' Schedules are reloaded only on ticks that land on second 58 or 2. A minute whose
                 ' ticks miss both seconds gets no reload.
-                iFifteenSeconds = Format(Now, "ss")
+                iSecond = Format(Now, "ss")
 40:
-                If iFifteenSeconds = 58 Or iFifteenSeconds = 2 Then
+                If iSecond = 58 Or iSecond = 2 Then
 50:
                     LoadSchedules(lstSchedules)
 60:
@@ -547,7 +547,6 @@ Partial Public Class frmLoader
 115:
                     sTestDate = MyItem.SubItems(ListCol_e.NextRun_e).Text
 116:
-                    sTestDate = MyItem.SubItems(ListCol_e.NextRun_e).Text
 117:
                     ' Fields are read from fixed positions: year 0-3, month 5-6, day 8-9, hour
                     ' 11-12, minute 14-15, with seconds taken as zero. Text that does not fit
@@ -563,11 +562,11 @@ Partial Public Class frmLoader
                         If MyItem.SubItems(ListCol_e.Status_e).Text = "Running" Then
                             'Check and see if we need to kill a job if its taking longer than the allowed backup hours
                             Try
-                                Dim sLastRun As Date = MyItem.SubItems(ListCol_e.LastRun_e).Text
+                                Dim dLastRun As Date = MyItem.SubItems(ListCol_e.LastRun_e).Text
                                 ' Jobs running longer than the allowed hours are killed by stored
                                 ' process ID. For example, 4 hours allows 240 minutes. Parse
                                 ' errors here are swallowed so the loop continues.
-                                If DateDiff(DateInterval.Minute, sLastRun, Now) > (CInt(txtHoursForBackup.Text) * 60) Then
+                                If DateDiff(DateInterval.Minute, dLastRun, Now) > (CInt(txtHoursForBackup.Text) * 60) Then
                                     KillProcessByID(CInt(MyItem.SubItems(ListCol_e.pID_e).Text))
                                     ResetMyScheduleLI(MyItem)
                                 End If

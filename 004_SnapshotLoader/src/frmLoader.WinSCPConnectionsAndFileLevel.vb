@@ -148,8 +148,6 @@ Partial Public Class frmLoader
             For Each sLine In sLines
 
                 sLine = sLine.Replace(ControlChars.Quote, "")
-                Dim iSpot = InStrRev(sLine, "/")
-                Dim sShortName = sLine.Substring(iSpot)
 
                 If sLine.Contains("flat.vmdk") Or
                         sLine.Contains(".vswp") Or
@@ -477,7 +475,6 @@ Partial Public Class frmLoader
 
     Private Sub cmdUnMapMirror_Click(sender As Object, e As EventArgs) Handles cmdUnMapMirror.Click
         UnMapDriveUsingNet(txtMirror.Text)
-        Dim d2 As New DirectoryInfo(txtMirror.Text)
     End Sub
 
     Private Sub cmdFileLevel_AddFolder_Click(sender As Object, e As EventArgs) Handles cmdFileLevel_AddFolder.Click

@@ -568,8 +568,6 @@ Module modREST
 
         Try
 
-            Dim concrete As String = sURL
-
             System.Net.ServicePointManager.Expect100Continue = True
             System.Net.ServicePointManager.SecurityProtocol = goSecurityProtocolType
             If gbCertificateAcceptAny Then
@@ -581,7 +579,7 @@ Module modREST
             Using oOldWebClient As New System.Net.WebClient
 
 
-                Dim response = oOldWebClient.DownloadString(concrete)
+                Dim response = oOldWebClient.DownloadString(sURL)
 
                 dt = ConvertJSONToDataTable(response)
 
@@ -608,9 +606,9 @@ Module modREST
             Dim Cols() As String = RegularExpressions.Regex.Split(sJSONObject.Replace("{", "").Replace("}", ""), msJSONComma).Where(Function(s) s <> "").ToArray
             For Each column In Cols
                 Try
-                    Dim sPosition As Integer = column.IndexOf(":")
-                    Dim ColumnName As String = (column.Substring(0, sPosition - 1))
-                    Dim ColumnValue As String = (column.Substring(sPosition + 1))
+                    Dim iPosition As Integer = column.IndexOf(":")
+                    Dim ColumnName As String = (column.Substring(0, iPosition - 1))
+                    Dim ColumnValue As String = (column.Substring(iPosition + 1))
                     If sTempColumns.Contains(ColumnName) Then
                     Else
                         sTempColumns.Add(ColumnName.Replace("\" & Chr(34), Chr(34)).Replace(Chr(34), ""))
@@ -633,9 +631,9 @@ Module modREST
             Dim dr As DataRow = dt.NewRow()
             For Each val As String In vals
                 Try
-                    Dim sPosition As Integer = val.IndexOf(":")
-                    Dim ColumnName As String = val.Substring(0, sPosition - 1).Replace("\" & Chr(34), Chr(34)).Replace(Chr(34), "")
-                    Dim ColumnValue As String = val.Substring(sPosition + 1).Replace("\" & Chr(34), Chr(34)).Replace(Chr(34), "").Replace("\" & Chr(47), Chr(47))
+                    Dim iPosition As Integer = val.IndexOf(":")
+                    Dim ColumnName As String = val.Substring(0, iPosition - 1).Replace("\" & Chr(34), Chr(34)).Replace(Chr(34), "")
+                    Dim ColumnValue As String = val.Substring(iPosition + 1).Replace("\" & Chr(34), Chr(34)).Replace(Chr(34), "").Replace("\" & Chr(47), Chr(47))
                     ' A name that the first object did not hold gets its column here.
                     If Not dt.Columns.Contains(ColumnName) Then dt.Columns.Add(ColumnName)
                     dr(ColumnName) = ColumnValue

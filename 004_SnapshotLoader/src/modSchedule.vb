@@ -1,6 +1,6 @@
 Module modSchedule
     Private msModuleName As String = "modSchedule"
-    Private goScheduleXMLFile As String = My.Application.Info.DirectoryPath & "\Schedules.xml"
+    Private msScheduleXMLFile As String = My.Application.Info.DirectoryPath & "\Schedules.xml"
     Public Structure SchdTask_str
         Dim Enabled As Boolean
         Dim TaskName As String
@@ -48,7 +48,7 @@ Module modSchedule
     Public Sub LoadSchedules(ByVal MyList As ListView)
         Try
             Dim MyDs As New DataSet
-            MyDs.ReadXml(goScheduleXMLFile)
+            MyDs.ReadXml(msScheduleXMLFile)
             If MyDs.Tables(0).Rows.Count > 0 Then
                 MyList.Items.Clear()
                 Dim RowCnt As Int16
@@ -111,7 +111,7 @@ Module modSchedule
 
                 myTable.Rows.Add(myRow)
             Next
-            MyDS.WriteXml(goScheduleXMLFile)
+            MyDS.WriteXml(msScheduleXMLFile)
             ColorMyScheduleList(MyList)
         Catch ex As Exception
             modProgram.WriteToErrorLog(msModuleName, "SaveSchedules", ex.Message, Erl)
@@ -127,10 +127,10 @@ Module modSchedule
             Dim wThree As Integer = 3
             Dim wFour As Integer = 4
             StartingDate = StartingDate.Date
-            Dim itisnow As DateTime = StartingDate.Add(New TimeSpan(RunAt.TimeOfDay.Hours, RunAt.TimeOfDay.Minutes, 0))
-            Dim NewRunDate As DateTime = itisnow
+            Dim dFirstRun As DateTime = StartingDate.Add(New TimeSpan(RunAt.TimeOfDay.Hours, RunAt.TimeOfDay.Minutes, 0))
+            Dim NewRunDate As DateTime = dFirstRun
             For i = 0 To 10000
-                NewRunDate = DateAdd(DateInterval.Day, i, itisnow)
+                NewRunDate = DateAdd(DateInterval.Day, i, dFirstRun)
 
                 If NewRunDate > Now And MyDayIsSelected(NewRunDate, RunON) = True And ThisIsMyWeek(RunWeek, wTwo, wThree, wFour) Then
                     NextScheduledTime = NewRunDate

@@ -161,15 +161,11 @@ Module modUpdate
         RunWinSCP = False
 
         Try
-            Dim sEXE As String = "procexp.exe"
+            Dim sEXE As String = "WinSCP.exe"
             Dim sEXEInstallFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) & "\WinSCP"
-            Dim sEXEDisplayName As String = ""
-            Dim sEXEDownload As String = ""
+            Dim sEXEDisplayName As String = "WinSCP"
+            Dim sEXEDownload As String = "https://winscp.net/download/WinSCP-5.13.4-Setup.exe"
             Dim sEXEInstallLocation As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\TempFile.exe"
-
-            sEXE = "WinSCP.exe"
-            sEXEDisplayName = "WinSCP"
-            sEXEDownload = "https://winscp.net/download/WinSCP-5.13.4-Setup.exe"
 
             Dim FileInfo As New IO.FileInfo(sEXEInstallFolder & "\" & sEXE)
             If FileInfo.Exists Then

@@ -107,10 +107,6 @@ Module modREST
                 gbWebServiceSecure = True
                 gbCertificateAcceptAny = True
                 goSecurityProtocolType = SecurityProtocolType.SystemDefault
-            ElseIf RESTCheck2(SecurityProtocolType.SystemDefault, UseSecure:=True, AcceptAnyCert:=True) Then
-                gbWebServiceSecure = True
-                gbCertificateAcceptAny = True
-                goSecurityProtocolType = SecurityProtocolType.SystemDefault
 
             End If
 
